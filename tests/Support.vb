@@ -1,0 +1,54 @@
+Imports Microsoft.Win32
+
+''' <summary>
+''' A data folder of its own for each test, registered as the program's WDir, with the registry
+''' put back as the test found it.
+''' </summary>
+Public Class DataFolder
+    Implements IDisposable
+
+    Private Shared Count As Integer
+    Private ReadOnly SavedWDir As Object
+    Private ReadOnly SavedSerial As Object
+    Public ReadOnly Path As String
+
+    Public Sub New(Optional Serial As String = Nothing)
+        SavedWDir = ReadKey("WDir")
+        SavedSerial = ReadKey("Serial")
+        Count += 1
+        ' No ".", "-", "(" or "[" in the path: the program filters and splits on them.
+        Path = IO.Path.Combine(IO.Path.GetTempPath(), "pslitetest_" & Process.GetCurrentProcess().Id & "_" & Count)
+        For Each Folder In {"config", "project", "attached"}
+            Directory.CreateDirectory(IO.Path.Combine(Path, Folder))
+        Next
+        File.WriteAllLines(IO.Path.Combine(Path, "config", "status.txt"), {"open" & vbTab & "Red", "close" & vbTab & "Green"})
+        File.WriteAllLines(IO.Path.Combine(Path, "config", "owner.txt"), {"山田　太郎", "田中　花子"})
+        WriteKey("WDir", Path)
+        WriteKey("Serial", Serial)
+    End Sub
+
+    Private Shared Function ReadKey(Name As String) As Object
+        Using Key = Registry.CurrentUser.OpenSubKey("Software\ps_lite\" & Name)
+            Return If(Key Is Nothing, Nothing, Key.GetValue("string"))
+        End Using
+    End Function
+
+    Public Shared Sub WriteKey(Name As String, Value As Object)
+        If Value Is Nothing Then
+            Registry.CurrentUser.DeleteSubKeyTree("Software\ps_lite\" & Name, False)
+        Else
+            Using Key = Registry.CurrentUser.CreateSubKey("Software\ps_lite\" & Name)
+                Key.SetValue("string", Value)
+            End Using
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WriteKey("WDir", SavedWDir)
+        WriteKey("Serial", SavedSerial)
+        For Each Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Form.Close()
+        Next
+        Directory.Delete(Path, True)
+    End Sub
+End Class
