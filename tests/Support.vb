@@ -52,3 +52,23 @@ Public Class DataFolder
         Directory.Delete(Path, True)
     End Sub
 End Class
+
+''' <summary>
+''' The user's bookmark file, put back as the test found it.
+''' </summary>
+Public Class BookmarkFile
+    Implements IDisposable
+
+    Public ReadOnly Path As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "ps_lite", "bookmark.ini")
+    Private ReadOnly Saved As Byte()
+
+    Public Sub New()
+        Directory.CreateDirectory(IO.Path.GetDirectoryName(Path))
+        If File.Exists(Path) Then Saved = File.ReadAllBytes(Path)
+        File.Delete(Path)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Saved Is Nothing Then File.Delete(Path) Else File.WriteAllBytes(Path, Saved)
+    End Sub
+End Class

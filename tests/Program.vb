@@ -1,0 +1,67 @@
+Imports ps_lite
+
+''' <summary>
+''' Drives the program the way a user does: MainMenu and the forms it opens, their buttons and
+''' menu items.
+''' </summary>
+Public Module Program
+
+    Public Function OpenMain() As MainMenu
+        Dim Main = Global.ps_lite.My.MyProject.Forms.MainMenu
+        Main.Show()
+        Return Main
+    End Function
+
+    Public Function Opened(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>
+    ''' Fills in the CreateProject form a handler just opened and saves it.
+    ''' </summary>
+    Public Sub SaveItem(Title As String, Optional Status As String = "open", Optional Owner As String = "山田　太郎",
+                        Optional Start As Date = #2026-12-01#, Optional Due As Date = #2026-12-10#, Optional Detail As String = "detail")
+        Dim Item = Opened(Of CreateProject)()
+        For Each Box In {Item.ProjectText, Item.TaskText, Item.ActionText}
+            If Not Box.ReadOnly Then Box.Text = Title
+        Next
+        Item.StatusList.Text = Status
+        Item.OwnerList.Text = Owner
+        Item.StartDate.Value = Start
+        Item.EndDate.Value = Due
+        Item.detail.Text = Detail
+        Item.SaveButton.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Makes a project through 案件検索 > 案件作成, as a user does, and returns the search screen
+    ''' refreshed. Item names carry the time to the second, so each new item waits for the next.
+    ''' </summary>
+    Public Function NewProject(Title As String, Optional Status As String = "open", Optional Owner As String = "山田　太郎",
+                               Optional Start As Date = #2026-12-01#, Optional Due As Date = #2026-12-10#) As SearchProject
+        OpenMain().Button2.PerformClick()
+        Dim Search = Opened(Of SearchProject)()
+        NextSecond()
+        Search.search.PerformClick()
+        SaveItem(Title, Status, Owner, Start, Due)
+        Search.CloseProject.PerformClick()
+        Return Search
+    End Function
+
+    Public Sub NextSecond()
+        Dim Now = Date.Now
+        Threading.Thread.Sleep(1000 - Now.Millisecond)
+    End Sub
+
+    ''' <summary>
+    ''' Makes the row current, as a click on it does, and picks the menu item.
+    ''' </summary>
+    Public Sub PickRow(Grid As DataGridView, Row As Integer, Item As ToolStripMenuItem)
+        Grid.CurrentCell = Grid(3, Row)
+        Item.PerformClick()
+    End Sub
+
+    Public Function Column(Grid As DataGridView, Index As Integer) As List(Of String)
+        Return Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(Index).Value)).ToList()
+    End Function
+End Module
