@@ -79,7 +79,7 @@ Public Class Form10
                 ' kind. For a path ending \p1\t3\a7.bak, the ID is a7, the task is t3 and the
                 ' project is p1.
                 Dim Sp1() = Split(A, ".")
-                Dim Sp2() = Split(Sp1(0), "\")
+                Dim Sp2() = Split(Sp1(0), Path.DirectorySeparatorChar)
                 Dim WCount = Sp2.Count - 1
                 Dim TAName As String = Sp2(WCount).Substring(0, 1)
                 ' Files whose name starts with any other letter are read but not listed.

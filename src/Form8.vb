@@ -31,7 +31,7 @@ Public Class Form8
             WDir = regstr
             ' The default cutoff is one year from today, so nearly all current records pass the
             ' date filter.
-            End1.Text = DateTime.Now.AddDays(365)
+            End1.Value = DateTime.Now.AddDays(365)
 
             StatusList1.Items.Clear()
             Dim FullFileName As String
@@ -129,7 +129,7 @@ Public Class Form8
                     Dim Status As String = Lin1(1)
                     Dim Owner As String = Lin1(2)
 
-                    Names = Split(Split(File, ".")(0), "\")
+                    Names = Split(Split(File, ".")(0), Path.DirectorySeparatorChar)
                     AName = Names.Count - 1
 
                     If CheckBox1.Checked = True Then
@@ -220,7 +220,7 @@ Public Class Form8
                     Dim Status As String = Lin1(1)
                     Dim Owner As String = Lin1(2)
 
-                    Names = Split(Split(File, ".")(0), "\")
+                    Names = Split(Split(File, ".")(0), Path.DirectorySeparatorChar)
                     AName = Names.Count - 1
 
                     If CheckBox1.Checked = True Then
@@ -790,7 +790,7 @@ Public Class Form8
 
                     ' The name is the text before the first dot in the full path, taken after the
                     ' last backslash. For example, "C:\w\project\p12.txt" gives "p12".
-                    Names = Split(Split(File, ".")(0), "\")
+                    Names = Split(Split(File, ".")(0), Path.DirectorySeparatorChar)
                     PNum = Names.Count - 1
 
                     ' FileNum stays 0 unless the attachment box is checked. A positive result

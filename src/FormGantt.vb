@@ -65,7 +65,7 @@ Public Class FormGantt
             rkey.Close()
 
             ' テキストボックスの定型文を設定する
-            End1.Text = Date.Now.AddDays(365)
+            End1.Value = Date.Now.AddDays(365)
 
             ' ステータスの選択肢の取得
 
@@ -175,7 +175,7 @@ Public Class FormGantt
 
                 ' This is the file name without its extension. It becomes the action's ID, and the
                 ' task name goes in the parent ID column.
-                Dim ActionFile() As String = Split(Split(ActionPath, ".")(0), "\")
+                Dim ActionFile() As String = Split(Split(ActionPath, ".")(0), Path.DirectorySeparatorChar)
                 Dim CountArray As Integer = ActionFile.Count - 1
                 Dim ProjectTitle As String = ActionList(0)
 
@@ -925,7 +925,7 @@ Public Class FormGantt
                             ' This takes the text before the first "." in the full path and then
                             ' its last "\" part. For "...\project\P\name.txt" that gives "name". A
                             ' "." earlier in the path would cut the name short.
-                            Dim ProjectPath() As String = Split(Split(p1, ".")(0), "\")
+                            Dim ProjectPath() As String = Split(Split(p1, ".")(0), Path.DirectorySeparatorChar)
 
                             j = ProjectPath.Count - 1
 

@@ -86,7 +86,7 @@ Public Class MainMenu
                         Dim aa() As String
                         Dim bb() As String
                         aa = Split(filename, ".")
-                        Dim projectnumber() As String = Split(aa(0), "\")
+                        Dim projectnumber() As String = Split(aa(0), Path.DirectorySeparatorChar)
                         ' Project file names split on "_" into exactly five fields, with the
                         ' license fourth and the PC ID fifth. For example, "a_b_c_3E5_ABCD.txt"
                         ' gives license "3E5" and PC ID "ABCD".

@@ -309,7 +309,7 @@ Module Module1
                     ' Derives the task name from its file path, e.g. "C:\w\project\P1\T1.txt"
                     ' splits on "." to "C:\w\project\P1\T1", then on "\" to its last part "T1".
                     ' The task's actions are then read from the folder project\P1\T1.
-                    Data2 = Split(Data2(0), "\")
+                    Data2 = Split(Data2(0), Path.DirectorySeparatorChar)
                     Dim Num As Integer = Data2.Count() - 1
                     Dim sFiles As String() = Directory.GetFiles(WDir1 & "\project\" & PName1 & "\" & Data2(Num), "*.txt", SearchOption.TopDirectoryOnly)
 

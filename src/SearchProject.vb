@@ -29,7 +29,7 @@ Public Class SearchProject
 
             ' The limit defaults to one year from today, so anything ending within the next year
             ' is listed at start.
-            End1.Text = DateTime.Now.AddDays(365)
+            End1.Value = DateTime.Now.AddDays(365)
 
             'ステイタス
             StatusList1.Items.Clear()
@@ -437,7 +437,7 @@ Public Class SearchProject
                                 ' This takes the text before the first "." in the whole path, then
                                 ' its last "\" part. For example, "C:\data\project\p012.txt" gives
                                 ' "p012". A "." in a folder name would cut the ID short.
-                                Dim ArX As String() = Split(Split(FileName, ".")(0), "\")
+                                Dim ArX As String() = Split(Split(FileName, ".")(0), Path.DirectorySeparatorChar)
                                 Dim listIndex As Integer = (ArX.Count) - 1
                                 Dim ATRow As Integer
                                 ATRow = CheckAttached(WDir, ArX(listIndex), "", "", 1)
