@@ -1180,7 +1180,7 @@ Public Class Form8
                         Next
                         'Year
                     Next
-                    DataGridView1.Columns.Item(TodayCol1 + 9).DefaultCellStyle.BackColor = Color.LightYellow
+                    DataGridView1.Columns.Item(TodayCol1 + 11).DefaultCellStyle.BackColor = Color.LightYellow
                     For c = 0 To StatusList.Count - 1
                         If TName = StatusList(c) Then
                             BackColor = StatusColor(c)

@@ -932,15 +932,11 @@ Public Class FormGantt
                             Dim projectstatus1 As String = ProjectList(1)
                             Dim projectowner1 As String = ProjectList(2)
 
-                            ' The date test reuses date1, which still holds the project's due
-                            ' date, not this task's.
                             If projectstatus1.Contains(StatusSelected) And projectowner1.Contains(OwnerSelected) = True _
-                                And DateTime.Compare(date1, date2) <= 0 Then
+                                And DateTime.Compare(DateTime.Parse(ProjectList(4)), date2) <= 0 Then
 
                                 For m = 15 To LineCount
-                                    ' The title tested here is projecttitle, the project's title,
-                                    ' not the task's own title.
-                                    If CStr(ProjectList(m)).Contains(Keyword1.Text) Or projecttitle.Contains(Keyword1.Text) Then
+                                    If CStr(ProjectList(m)).Contains(Keyword1.Text) Or CStr(ProjectList(0)).Contains(Keyword1.Text) Then
 
 
                                         Item = "  |-->" + ProjectList(0)

@@ -213,7 +213,7 @@ Module Module1
         ReportFileName = WDir1 & "\attached\" & PName1 & "\Report_" & DtNowString & ".txt"
 
         'get config data
-        Dim sConfigFileName As String = WDir & "\config\status.txt"
+        Dim sConfigFileName As String = WDir1 & "\config\status.txt"
         Dim sr As New StreamReader(sConfigFileName, Encoding.Default)
 
         Do While sr.Peek() <> -1
@@ -224,7 +224,7 @@ Module Module1
         Loop
         sr.Close()
 
-        sConfigFileName = WDir & "\config\owner.txt"
+        sConfigFileName = WDir1 & "\config\owner.txt"
         Dim sr2 As New StreamReader(sConfigFileName, Encoding.Default)
 
         Do While sr2.Peek() <> -1
