@@ -1,18 +1,19 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Answers the modal dialogs (MsgBox, MessageBox, the folder dialog) that a handler opens, one
-''' after another from a timer, and keeps the text each one showed.
+''' Answers the modal dialogs (MsgBox, MessageBox, the folder and save dialogs) that a handler
+''' opens, one after another from a timer, and keeps the text each one showed. A path answers a
+''' save dialog.
 ''' </summary>
 Public Class Modal
     Implements IDisposable
 
     Public ReadOnly Texts As New List(Of String)
-    Private ReadOnly Answers As Queue(Of DialogResult)
+    Private ReadOnly Answers As Queue(Of Object)
     Private WithEvents Ticker As New Timer With {.Interval = 100}
 
-    Public Sub New(ParamArray Answers() As DialogResult)
-        Me.Answers = New Queue(Of DialogResult)(Answers)
+    Public Sub New(ParamArray Answers() As Object)
+        Me.Answers = New Queue(Of Object)(Answers)
         Ticker.Start()
     End Sub
 
@@ -21,6 +22,11 @@ Public Class Modal
             Dim Field = Dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Texts.Add(If(Field Is Nothing, Dialog.Text, Field.GetValue(Dialog)))
             Dim Answer = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            If TypeOf Answer Is String Then
+                AllControls(Dialog).OfType(Of ComboBox)().First(Function(b) b.Text.EndsWith(".txt")).Text = Answer
+                Dialog.AcceptButton.PerformClick()
+                Continue For
+            End If
             Dim Button = AllControls(Dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = Answer OrElse (Answer = DialogResult.OK AndAlso b.Text = "OK"))
             If Button Is Nothing Then
                 Dialog.DialogResult = Answer

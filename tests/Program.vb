@@ -12,6 +12,11 @@ Public Module Program
         Return Main
     End Function
 
+    Public Function OpenSearch() As SearchProject
+        OpenMain().Button2.PerformClick()
+        Return Opened(Of SearchProject)()
+    End Function
+
     Public Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
@@ -39,8 +44,7 @@ Public Module Program
     ''' </summary>
     Public Function NewProject(Title As String, Optional Status As String = "open", Optional Owner As String = "山田　太郎",
                                Optional Start As Date = #2026-12-01#, Optional Due As Date = #2026-12-10#) As SearchProject
-        OpenMain().Button2.PerformClick()
-        Dim Search = Opened(Of SearchProject)()
+        Dim Search = OpenSearch()
         NextSecond()
         Search.search.PerformClick()
         SaveItem(Title, Status, Owner, Start, Due)
@@ -60,6 +64,14 @@ Public Module Program
         Grid.CurrentCell = Grid(3, Row)
         Item.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' The grid's rows, their first columns joined with commas, in order: the files are listed in
+    ''' the order the file system gives.
+    ''' </summary>
+    Public Function SortedRows(Grid As DataGridView, Columns As Integer) As String()
+        Return Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join(",", Enumerable.Range(0, Columns).Select(Function(c) r.Cells(c).Value))).OrderBy(Function(r) r).ToArray()
+    End Function
 
     Public Function Column(Grid As DataGridView, Index As Integer) As List(Of String)
         Return Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(Index).Value)).ToList()

@@ -27,6 +27,23 @@ Public Class DataFolder
         WriteKey("Serial", Serial)
     End Sub
 
+    ''' <summary>
+    ''' Writes an item file in the layout CreateProject saves, under project\. Name is the path
+    ''' below project\ without .txt, with "/" between levels. Like CreateProject, it makes the
+    ''' item's attachment folder, and its own folder for a project or task.
+    ''' </summary>
+    Public Function WriteItem(Name As String, Title As String, Optional Status As String = "open", Optional Owner As String = "山田　太郎",
+                              Optional Start As Date = #2026-04-01#, Optional Due As Date = #2026-04-10#, Optional Detail As String = "detail") As String
+        Dim Item = IO.Path.Combine(Path, "project", Name)
+        If Not IO.Path.GetFileName(Name).StartsWith("a_") Then Directory.CreateDirectory(Item)
+        Directory.CreateDirectory(IO.Path.Combine(Path, "attached", Name))
+        Dim Lines As New List(Of String) From {Title, Status, Owner, Start.ToLongDateString(), Due.ToLongDateString()}
+        Lines.AddRange(Enumerable.Range(1, 10).Select(Function(i) "free" & i))
+        Lines.Add(Detail)
+        File.WriteAllLines(Item & ".txt", Lines)
+        Return Item & ".txt"
+    End Function
+
     Private Shared Function ReadKey(Name As String) As Object
         Using Key = Registry.CurrentUser.OpenSubKey("Software\ps_lite\" & Name)
             Return If(Key Is Nothing, Nothing, Key.GetValue("string"))
