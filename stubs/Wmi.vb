@@ -7,10 +7,10 @@ Imports System.Net.NetworkInformation
 Module Wmi
 
     ''' <summary>
-    ''' Found before Microsoft.VisualBasic.Interaction.GetObject by the code in ps_lite.
+    ''' Found before Microsoft.VisualBasic.Interaction.GetObject by the code in ps_lite, whose only
+    ''' moniker is "winmgmts:".
     ''' </summary>
     Public Function GetObject(PathName As String) As Object
-        If PathName <> "winmgmts:" Then Return Interaction.GetObject(PathName)
         Return New WmiService()
     End Function
 
