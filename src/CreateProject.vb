@@ -234,7 +234,7 @@ Public Class CreateProject
         Detail2 = detail.Text
         ' Only line breaks are encoded. The subject and the other characters go into the mailto
         ' link as they are.
-        Detail2 = Detail2.Replace(Environment.NewLine, "%0D%0A")
+        Detail2 = Detail2.Replace(vbCrLf, vbLf).Replace(vbLf, "%0D%0A")
         Call Process.Start("mailto:" & ToAdd & "?subject=" & Title & "&body=" & Detail2)
 
     End Sub

@@ -51,8 +51,11 @@ Public Class CreateProjectTests
             Directory.Delete(Attached, True)
             Item.Button1.PerformClick()
             Assert.True(Directory.Exists(Attached))
-            ' Opening the folder is handed to the file manager, which Mono cannot start.
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() Item.Button1.PerformClick())
+            ' Opening the folder is handed to the file manager.
+            Using Opener As New Desktop()
+                Item.Button1.PerformClick()
+                Assert.Equal(Attached, Opener.Opened())
+            End Using
             Item.Close()
             Using Answers As New Modal()
                 Opened(Of SearchProject)().search.PerformClick()
@@ -64,10 +67,10 @@ Public Class CreateProjectTests
 
     <Fact>
     Public Sub MailHandsTheItemToTheMailClient()
-        Using Data As New DataFolder()
-            Data.WriteItem("p_1", "案件")
-            ' The mailto: link goes to the mail client, which Mono cannot start.
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() EditFirstProject().CloseButton.PerformClick())
+        Using Data As New DataFolder(), Opener As New Desktop()
+            Data.WriteItem("p_1", "案件", Detail:="詳細" & vbLf & "2行目")
+            EditFirstProject().CloseButton.PerformClick()
+            Assert.Equal("mailto:?subject=案件&body=詳細%0D%0A2行目", Opener.Opened())
         End Using
     End Sub
 End Class

@@ -85,9 +85,14 @@ Public Class FormGanttTests
             Data.WriteItem("p_1/t_1/a_3", "確認3", "open", "田中　花子")
             Data.WriteItem("p_1/t_1/a_4", "確認4", "open", "外部")
             Dim View = OpenView()
-            ' Opening the report is handed to the viewer, which Mono cannot start.
-            Assert.Throws(Of ComponentModel.Win32Exception)(Sub() View.レポート作成ToolStripMenuItem.PerformClick())
-            Dim Report = File.ReadAllLines(Directory.GetFiles(Path.Combine(Data.Path, "attached", "p_1"), "Report_*.txt").Single())
+            Dim ReportFile As String
+            ' The report is handed to the viewer once written.
+            Using Opener As New Desktop()
+                View.レポート作成ToolStripMenuItem.PerformClick()
+                ReportFile = Directory.GetFiles(Path.Combine(Data.Path, "attached", "p_1"), "Report_*.txt").Single()
+                Assert.Equal(ReportFile, Opener.Opened())
+            End Using
+            Dim Report = File.ReadAllLines(ReportFile)
             Assert.Equal("大分類: 案件", Report(0))
             Assert.Contains("中分類: 作業", Report)
             Assert.Contains("山田　太郎" & vbTab & vbTab & "1" & vbTab & vbTab & "1" & vbTab & vbTab & "2", Report)

@@ -17,7 +17,7 @@ Public Class DataFolder
         SavedSerial = ReadKey("Serial")
         Count += 1
         ' No ".", "-", "(" or "[" in the path: the program filters and splits on them.
-        Path = IO.Path.Combine(IO.Path.GetTempPath(), "pslitetest_" & Process.GetCurrentProcess().Id & "_" & Count)
+        Path = IO.Path.Combine(IO.Path.GetTempPath(), "pslitetest_" & Diagnostics.Process.GetCurrentProcess().Id & "_" & Count)
         For Each Folder In {"config", "project", "attached"}
             Directory.CreateDirectory(IO.Path.Combine(Path, Folder))
         Next
@@ -71,21 +71,64 @@ Public Class DataFolder
 End Class
 
 ''' <summary>
-''' The user's bookmark file, put back as the test found it.
+''' The user's bookmark folder, AppData\ps_lite, taken away as on a first run, then put back as the
+''' test found it.
 ''' </summary>
 Public Class BookmarkFile
     Implements IDisposable
 
-    Public ReadOnly Path As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "ps_lite", "bookmark.ini")
+    Private ReadOnly Folder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "ps_lite")
+    Public ReadOnly Path As String = IO.Path.Combine(Folder, "bookmark.ini")
+    Private ReadOnly Existed As Boolean = Directory.Exists(Folder)
     Private ReadOnly Saved As Byte()
 
     Public Sub New()
-        Directory.CreateDirectory(IO.Path.GetDirectoryName(Path))
-        If File.Exists(Path) Then Saved = File.ReadAllBytes(Path)
-        File.Delete(Path)
+        If File.Exists(Path) Then
+            Saved = File.ReadAllBytes(Path)
+            File.Delete(Path)
+        End If
+        If Existed Then Directory.Delete(Folder)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Saved Is Nothing Then File.Delete(Path) Else File.WriteAllBytes(Path, Saved)
+        If File.Exists(Path) Then File.Delete(Path)
+        If Existed Then Directory.CreateDirectory(Folder) Else If Directory.Exists(Folder) Then Directory.Delete(Folder)
+        If Saved IsNot Nothing Then File.WriteAllBytes(Path, Saved)
+    End Sub
+End Class
+
+''' <summary>
+''' An xdg-open first on the PATH that keeps the target it is handed, in place of the desktop's.
+''' The PATH is put back as the test found it.
+''' </summary>
+Public Class Desktop
+    Implements IDisposable
+
+    Private ReadOnly SavedPath As String = Environment.GetEnvironmentVariable("PATH")
+    Private ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "pslitedesktop_" & Diagnostics.Process.GetCurrentProcess().Id)
+
+    Public Sub New()
+        Directory.CreateDirectory(Folder)
+        Dim Script = IO.Path.Combine(Folder, "xdg-open")
+        File.WriteAllText(Script, "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > ""$0.part"" && mv ""$0.part"" ""$0.target""" & vbLf)
+        Diagnostics.Process.Start(New ProcessStartInfo("chmod", "+x " & Script) With {.UseShellExecute = False}).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Folder & IO.Path.PathSeparator & SavedPath)
+    End Sub
+
+    ''' <summary>
+    ''' The target that xdg-open was handed, once it has written it.
+    ''' </summary>
+    Public Function Opened() As String
+        Dim Target = IO.Path.Combine(Folder, "xdg-open.target")
+        For Wait = 1 To 50
+            If File.Exists(Target) Then Return File.ReadAllText(Target)
+            Threading.Thread.Sleep(100)
+        Next
+        Return Nothing
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.SetEnvironmentVariable("PATH", SavedPath)
+        Directory.Delete(Folder, True)
     End Sub
 End Class
