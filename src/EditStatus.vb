@@ -35,19 +35,10 @@ Public Class EditStatus
 
     Private Sub EditStatus_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Dim row As Integer
-        Dim t_color As New DataTable
-        t_color.Columns.Add("Display", GetType(String))
-        t_color.Columns.Add("Value", GetType(Integer))
-        For row = 0 To 7
-            t_color.Rows.Add(ColorCode(row), row)
-        Next
         Dim col_c As New DataGridViewComboBoxColumn
-        ' The colour cell holds the integer index; the combo shows the matching name.
+        ' The colour cell holds the colour name itself, picked from the names of ColorCode.
         col_c = DirectCast(Me.DataGridView1.Columns(1), DataGridViewComboBoxColumn)
-        col_c.DataSource = t_color
-        col_c.ValueMember = "Value"
-        col_c.DisplayMember = "Display"
+        col_c.Items.AddRange(ColorCode)
 
         Dim sl_C As Integer
         Dim sl_Cv As Integer
@@ -79,7 +70,7 @@ Public Class EditStatus
                         End If
                     Next
 
-                    DataGridView1.Rows.Add(cf(0), sl_Cv)
+                    DataGridView1.Rows.Add(cf(0), ColorCode(sl_Cv))
                 End While
                 sr_S.Close()
             End If
@@ -103,11 +94,11 @@ Public Class EditStatus
 
         '項目数だけ繰り返し
         For i = 0 To DataGridView1.RowCount - 2 Step 1
-            ' RowCount - 2 skips the blank new-entry row. An unset colour converts to 0 and saves
-            ' as Red; index 3 saves as Lime.
+            ' RowCount - 2 skips the blank new-entry row. An unset colour saves as Red.
             Dim StatusData As String = Convert.ToString(DataGridView1.Item(0, i).Value)
-            Datav2 = CStr(Convert.ToInt32(DataGridView1.Item(1, i).Value))
-            Data = StatusData & vbTab & ColorCode(CInt(Datav2))
+            Datav2 = Convert.ToString(DataGridView1.Item(1, i).Value)
+            If Datav2 = "" Then Datav2 = ColorCode(0)
+            Data = StatusData & vbTab & Datav2
             sw_S.WriteLine(Data)
         Next
         sw_S.Close()

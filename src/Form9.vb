@@ -6,7 +6,8 @@ Imports System.Text
 ''' </summary>
 Public Class Form9
 
-    Dim BookFile As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\ps_lite\bookmark.ini"
+    Dim UDir As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\ps_lite"
+    Dim BookFile As String = UDir & "\bookmark.ini"
 
     Private Sub Form9_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DataGridView1.Rows.Clear()
@@ -24,6 +25,9 @@ Public Class Form9
     End Sub
 
     Private Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
+        If Not Directory.Exists(UDir) Then
+            Directory.CreateDirectory(UDir)
+        End If
         Dim sw As New StreamWriter(BookFile, False, Encoding.Default)
         ' RowCount - 2 skips the grid's blank new-entry row.
         For i = 0 To DataGridView1.RowCount - 2

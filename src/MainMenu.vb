@@ -242,6 +242,9 @@ Public Class MainMenu
     Private Sub 追加ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 追加ToolStripMenuItem.Click
         UDir = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\ps_lite"
         BookFile = UDir & "\bookmark.ini"
+        If Not Directory.Exists(UDir) Then
+            Directory.CreateDirectory(UDir)
+        End If
 
         ' The current data folder is appended as one line. Duplicates are not checked.
         Dim sw As New StreamWriter(BookFile, True, Encoding.Default)

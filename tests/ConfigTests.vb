@@ -21,11 +21,21 @@ Public Class ConfigTests
             OpenMain().Config.PerformClick()
             Opened(Of ConfigMenu)().Button1.PerformClick()
             Dim Editor = Opened(Of EditStatus)()
-            Assert.Equal({"0", "4"}, Column(Editor.DataGridView1, 1).Take(2))
-            Editor.DataGridView1(0, 1).Value = "done"
-            Editor.DataGridView1(1, 1).Value = 3
+            Dim Grid = Editor.DataGridView1
+            Assert.Equal({"Red", "Green"}, Column(Grid, 1).Take(2))
+            Grid(0, 1).Value = "done"
+            ' The user picks a colour from the cell's list.
+            Grid.CurrentCell = Grid(1, 1)
+            Grid.BeginEdit(True)
+            DirectCast(Grid.EditingControl, ComboBox).SelectedItem = "Lime"
+            Grid.EndEdit()
+            ' A new row whose colour cell is opened and left saves as Red.
+            Grid.Rows.Add("保留")
+            Grid.CurrentCell = Grid(1, 2)
+            Grid.BeginEdit(True)
+            Grid.EndEdit()
             Editor.SaveButton.PerformClick()
-            Assert.Equal({"open" & vbTab & "Red", "done" & vbTab & "Lime"}, File.ReadAllLines(Path.Combine(Data.Path, "config", "status.txt")))
+            Assert.Equal({"open" & vbTab & "Red", "done" & vbTab & "Lime", "保留" & vbTab & "Red"}, File.ReadAllLines(Path.Combine(Data.Path, "config", "status.txt")))
         End Using
     End Sub
 End Class

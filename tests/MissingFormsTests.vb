@@ -6,13 +6,16 @@ Public Class MissingFormsTests
     Public Sub Form9EditsTheBookmarkList()
         Using Data As New DataFolder(), Marks As New BookmarkFile()
             Dim Main = OpenMain()
+            Main.編集ToolStripMenuItem.PerformClick()
+            Opened(Of Form9)().DataGridView1.Rows.Add("/srv/old")
+            Opened(Of Form9)().SaveButton.PerformClick()
             Main.追加ToolStripMenuItem.PerformClick()
             Main.編集ToolStripMenuItem.PerformClick()
             Dim Editor = Opened(Of Form9)()
-            Assert.Equal({Data.Path}, Column(Editor.DataGridView1, 0).Take(1))
+            Assert.Equal({"/srv/old", Data.Path}, Column(Editor.DataGridView1, 0).Take(2))
             Editor.DataGridView1(0, 0).Value = "/srv/shared"
             Editor.SaveButton.PerformClick()
-            Assert.Equal({"/srv/shared"}, File.ReadAllLines(Marks.Path))
+            Assert.Equal({"/srv/shared", Data.Path}, File.ReadAllLines(Marks.Path))
         End Using
     End Sub
 
