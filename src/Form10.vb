@@ -33,6 +33,16 @@ Public Class Form10
             WDir = DirectCast(RegistryKey1.GetValue("string"), String)
             '閉じる
             RegistryKey1.Close()
+            ' Each status.txt line is a status name, a tab, then the colour name ShowDG1 matches.
+            If File.Exists(WDir & "\config\status.txt") Then
+                Dim Sr As New StreamReader(WDir & "\config\status.txt", Encoding.Default)
+                Do While Sr.Peek <> -1
+                    Dim lins() As String = Split(Sr.ReadLine(), vbTab)
+                    StatusList.Add(lins(0))
+                    StatusColor.Add(lins(1))
+                Loop
+                Sr.Close()
+            End If
             ShowDG1()
         End If
     End Sub
@@ -158,9 +168,7 @@ Public Class Form10
             '/ステータス色分け/終わり/////////////////////////////////////////////////////////////////////////////
         Next
 
-        If DataGridView1.RowCount <> 0 Then
-            TextBox2.Text = DataGridView1.RowCount
-        End If
+        TextBox2.Text = DataGridView1.RowCount
 
     End Sub
 

@@ -535,9 +535,9 @@ Public Class Form8
         If TAName <> "" Then
             TACode = TAName.Substring(0, 1)
 
-            ' Project rows go through DeleteProject. Task and action rows go through MoveProject.
+            ' Project, task and action rows all go to the trash through MoveProject.
             If String.Compare(TACode, "p") = 0 Then
-                DeleteProject(WDir, PName, "", "", 1)
+                MoveProject(WDir, PName, "", "", 1)
             ElseIf String.Compare(TACode, "t") = 0 Then
                 MoveProject(WDir, PName, TAName, "", 2)
             ElseIf String.Compare(TACode, "a") = 0 Then
@@ -577,7 +577,7 @@ Public Class Form8
             TACode = TAName.Substring(0, 1)
 
             If String.Compare(TACode, "p") = 0 Then
-                DeleteProject(WDir, PName, "", "", 1)
+                MoveProject(WDir, PName, "", "", 1)
             ElseIf String.Compare(TACode, "t") = 0 Then
                 MoveProject(WDir, PName, TAName, "", 2)
             ElseIf String.Compare(TACode, "a") = 0 Then
@@ -605,7 +605,7 @@ Public Class Form8
                 TACode = TAName.Substring(0, 1)
 
                 If String.Compare(TACode, "p") = 0 Then
-                    DeleteProject(WDir, PName, "", "", 1)
+                    MoveProject(WDir, PName, "", "", 1)
                 ElseIf String.Compare(TACode, "t") = 0 Then
                     MoveProject(WDir, PName, TAName, "", 2)
                 ElseIf String.Compare(TACode, "a") = 0 Then
@@ -1237,9 +1237,9 @@ Public Class Form8
             ' gantt headers.
             DataGridView1.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
             DataGridView1.ColumnHeadersHeight = 50
-            ' TextBox2 shows the number of rows found.
-            TextBox2.Text = DataGridView1.RowCount
             DataGridView1.ClearSelection()
         End If
+        ' TextBox2 shows the number of rows found.
+        TextBox2.Text = DataGridView1.RowCount
     End Sub
 End Class

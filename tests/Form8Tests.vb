@@ -31,7 +31,7 @@ Public Class Form8Tests
             Assert.Equal({"p_1", "p_2"}, Red())
             All.Keyword1.Text = "仕様書"
             All.CloseProject.PerformClick()
-            Assert.Equal(0, All.DataGridView1.RowCount)
+            Assert.Equal("0", All.TextBox2.Text)
             All.CheckBox1.Checked = True
             All.CloseProject.PerformClick()
             Assert.Equal({"p_2"}, Column(All.DataGridView1, 0))
