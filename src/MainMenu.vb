@@ -25,7 +25,7 @@ Public Class MainMenu
         'Datafolder reg load
         regkey = Registry.CurrentUser.OpenSubKey("Software\ps_lite\WDir", False)
         ' The rest of the load runs only when both the WDir and Serial registry keys exist.
-        ' Otherwise UDir and BookFile stay unset.
+        ' The bookmark menu sets UDir and BookFile itself, so it works without them.
         If Not regkey Is Nothing Then
             WDir = regkey.GetValue("string")
             TextBox1.Text = WDir
@@ -284,6 +284,8 @@ Public Class MainMenu
     End Sub
 
     Private Sub ブックマークToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ブックマークToolStripMenuItem.Click
+        UDir = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\ps_lite"
+        BookFile = UDir & "\bookmark.ini"
 
         ' Only the bookmark entries after the three fixed items are removed. Index 3 is removed
         ' each time because the later items shift down.

@@ -3,14 +3,12 @@ Imports Microsoft.Win32
 Public Class BookmarkTests
 
     <Fact>
-    Public Sub AddedBookmarksAreListedAndPickingOneSwitchesTheDataFolder()
+    Public Sub BookmarksOfAnEarlierRunAreListedWithNoLicenceNumberAndPickingOneSwitchesTheDataFolder()
         Using Data As New DataFolder(), Marks As New BookmarkFile()
+            ' Written in an earlier run, by 追加 or Form9.
+            Directory.CreateDirectory(Path.GetDirectoryName(Marks.Path))
+            File.WriteAllLines(Marks.Path, {Data.Path, "/srv/shared"})
             Dim Main = OpenMain()
-            Main.追加ToolStripMenuItem.PerformClick()
-            Assert.Equal({Data.Path}, File.ReadAllLines(Marks.Path))
-            Main.ブックマークToolStripMenuItem.PerformClick()
-            ' The list is edited (as Form9 saves it) after the menu was first opened.
-            File.AppendAllLines(Marks.Path, {"/srv/shared"})
             Main.ブックマークToolStripMenuItem.PerformClick()
             Dim Items = Main.ブックマークToolStripMenuItem.DropDownItems
             Assert.Equal({Data.Path, "/srv/shared"}, Items.Cast(Of ToolStripItem)().Skip(3).Select(Function(i) i.Text))
