@@ -49,6 +49,7 @@ Public Class EditStatus
 
         Else
             WDir = DirectCast(regkey.GetValue("string"), String)
+            regkey.Close()
 
             Dim cf() As String
 
@@ -88,6 +89,12 @@ Public Class EditStatus
 
         Dim Data As String
         Dim Datav2 As String
+
+        ' Without a data folder at load there is no file to write.
+        If StatusFile = "" Then
+            MsgBox("データフォルダーを指定してください")
+            Exit Sub
+        End If
 
         Dim sw_S As New StreamWriter(StatusFile, False, System.Text.Encoding.Default)
 

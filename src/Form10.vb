@@ -85,11 +85,10 @@ Public Class Form10
                 Dim Str0 As String = HeaderList.Item(0)
                 Dim Str1 As String = HeaderList.Item(1)
                 Dim Str2 As String = HeaderList.Item(2)
-                ' The item ID is the file name up to its first dot, and its first letter gives the
-                ' kind. For a path ending \p1\t3\a7.bak, the ID is a7, the task is t3 and the
+                ' The item ID is the file name without its extension, and its first letter gives
+                ' the kind. For a path ending \p1\t3\a7.bak, the ID is a7, the task is t3 and the
                 ' project is p1.
-                Dim Sp1() = Split(A, ".")
-                Dim Sp2() = Split(Sp1(0), Path.DirectorySeparatorChar)
+                Dim Sp2() = Split(Path.ChangeExtension(A, Nothing), Path.DirectorySeparatorChar)
                 Dim WCount = Sp2.Count - 1
                 Dim TAName As String = Sp2(WCount).Substring(0, 1)
                 ' Files whose name starts with any other letter are read but not listed.
@@ -137,7 +136,7 @@ Public Class Form10
             '/ステータス色分け/////////////////////////////////////////////////////////////////////////////
 
 
-            Dim StatusColor As String
+            Dim StatusColor As String = Nothing
             ' The local StatusColor hides the field of the same name, so the colour list is
             ' reached through Me. With no matching status, the text keeps its default colour.
             For j = 0 To StatusList.Count - 1
@@ -177,9 +176,9 @@ Public Class Form10
 
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
             If e.Button = Windows.Forms.MouseButtons.Right Then
-                ' A right click selects the clicked cell and attaches the delete and restore menu
-                ' to the grid.
-                DataGridView1(e.ColumnIndex, e.RowIndex).Selected = True
+                ' A right click makes the clicked cell current, so the delete and restore menu it
+                ' attaches to the grid acts on that row.
+                DataGridView1.CurrentCell = DataGridView1(e.ColumnIndex, e.RowIndex)
                 Me.DataGridView1.ContextMenuStrip =
                 Me.ContextMenuStrip1
             End If
@@ -241,7 +240,7 @@ Public Class Form10
        System.Windows.Forms.KeyEventArgs) Handles DataGridView1.KeyDown
 
         'Deleteキー
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DataGridView1.CurrentRow IsNot Nothing Then
 
             Dim Res As DialogResult = MessageBox.Show("削除してよろしいですか？",
          "確認",

@@ -109,7 +109,7 @@ Public Class Form8
         'タスクすべてループし、それぞれアクションを表示
         For Each File In filenames
             '(が含まれない かつ .txtを含むもの
-            If (Not File.Contains("(")) And (Not File.Contains("コピー")) Then
+            If (Not Path.GetFileName(File).Contains("(")) And (Not Path.GetFileName(File).Contains("コピー")) Then
                 If File.Contains(".txt") Then
 
                     Dim Lin1 As New ArrayList
@@ -129,7 +129,7 @@ Public Class Form8
                     Dim Status As String = Lin1(1)
                     Dim Owner As String = Lin1(2)
 
-                    Names = Split(Split(File, ".")(0), Path.DirectorySeparatorChar)
+                    Names = Split(Path.ChangeExtension(File, Nothing), Path.DirectorySeparatorChar)
                     AName = Names.Count - 1
 
                     If CheckBox1.Checked = True Then
@@ -203,7 +203,7 @@ Public Class Form8
         'ふぁいるすべてループし、ないよう格納
         For Each File In filenames
             '(が含まれない かつ .txtを含むもの
-            If (Not File.Contains("(")) And (Not File.Contains("コピー")) Then
+            If (Not Path.GetFileName(File).Contains("(")) And (Not Path.GetFileName(File).Contains("コピー")) Then
                 If File.Contains(".txt") Then
 
                     Dim Lin1 As New ArrayList
@@ -220,7 +220,7 @@ Public Class Form8
                     Dim Status As String = Lin1(1)
                     Dim Owner As String = Lin1(2)
 
-                    Names = Split(Split(File, ".")(0), Path.DirectorySeparatorChar)
+                    Names = Split(Path.ChangeExtension(File, Nothing), Path.DirectorySeparatorChar)
                     AName = Names.Count - 1
 
                     If CheckBox1.Checked = True Then
@@ -269,13 +269,13 @@ Public Class Form8
 
     ''' <summary>
     ''' Clicks on headers (index -1) are ignored. The context menu is attached to the grid only
-    ''' after a right-click on a data cell.
+    ''' after a right-click on a data cell, which becomes current so the menu acts on its row.
     ''' </summary>
     Private Sub DataGridView1_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
         If e.RowIndex >= 0 Then
             If e.ColumnIndex >= 0 Then
                 If e.Button = Windows.Forms.MouseButtons.Right Then
-                    DataGridView1(e.ColumnIndex, e.RowIndex).Selected = True
+                    DataGridView1.CurrentCell = DataGridView1(e.ColumnIndex, e.RowIndex)
                     DataGridView1.ContextMenuStrip = ContextMenuStrip1
                 End If
             End If
@@ -590,7 +590,7 @@ Public Class Form8
     End Sub
     Private Sub datagridview1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         ' Unlike the menu items, the Delete key acts at once without the confirmation dialog.
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DataGridView1.CurrentRow IsNot Nothing Then
 
             Dim CurrentRow As Integer
             Dim TACode As String
@@ -668,9 +668,8 @@ Public Class Form8
             Next i
             For i = 0 To DataGridView1.Rows.Count - 1
                 For j = 3 To DataGridView1.Columns.Count - 1
-                    ' With late binding, an empty string also compares equal to Nothing here, so
-                    ' empty cells are written as a single space.
-                    If DataGridView1.Rows(i).Cells(j).Value = Nothing Then
+                    ' Empty cells are written as a single space.
+                    If Convert.ToString(DataGridView1.Rows(i).Cells(j).Value) = "" Then
                         StrValue = " "
                     Else
                         StrValue = DataGridView1.Rows(i).Cells(j).Value.ToString
@@ -770,12 +769,12 @@ Public Class Form8
         'ProjectDir下のファイ・フォルダをFor eachで全部取得ループ
         For Each File In ProjectDirs
             '(が含まれない かつ .txtを含むもの
-            If (Not File.Contains("(")) And (Not File.Contains("コピー")) And (Not File.Contains("-")) And (Not File.Contains("[")) Then
+            If (Not Path.GetFileName(File).Contains("(")) And (Not Path.GetFileName(File).Contains("コピー")) And (Not Path.GetFileName(File).Contains("-")) And (Not Path.GetFileName(File).Contains("[")) Then
                 If File.Contains(".txt") Then
 
                     'プロジェクトファイル
                     Dim Lin1 As New ArrayList
-                    Dim Sr1 As New StreamReader(File, System.Text.Encoding.Default, True)
+                    Using Sr1 As New StreamReader(File, System.Text.Encoding.Default, True)
                     Dim LinNum As Integer
                     Do While Sr1.Peek <> -1
                         Lin1.Add(Sr1.ReadLine())
@@ -788,9 +787,9 @@ Public Class Form8
                     Dim Status As String = Lin1(1)
                     Dim Owner As String = Lin1(2)
 
-                    ' The name is the text before the first dot in the full path, taken after the
-                    ' last backslash. For example, "C:\w\project\p12.txt" gives "p12".
-                    Names = Split(Split(File, ".")(0), Path.DirectorySeparatorChar)
+                    ' The name is the full path without its extension, taken after the last
+                    ' backslash. For example, "C:\w\project\p12.txt" gives "p12".
+                    Names = Split(Path.ChangeExtension(File, Nothing), Path.DirectorySeparatorChar)
                     PNum = Names.Count - 1
 
                     ' FileNum stays 0 unless the attachment box is checked. A positive result
@@ -853,7 +852,7 @@ Public Class Form8
                     ' folder path from the PName field, not from a parameter.
                     PName = Names(PNum)
                     ShowTask(PName)
-                    Sr1.Close()
+                    End Using
                 End If
             End If
         Next
@@ -891,6 +890,7 @@ Public Class Form8
                 Next b
             End If
 
+            BackColor = Nothing
             For c = 0 To StatusList.Count - 1
                 If TName = StatusList(c) Then
                     BackColor = StatusColor(c)
@@ -984,6 +984,7 @@ Public Class Form8
                     StartNum = DateDiff("d", SDate1, SDate, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, Microsoft.VisualBasic.FirstWeekOfYear.Jan1)
                     EndDay = DateDiff("d", EDate, EDate1, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, Microsoft.VisualBasic.FirstWeekOfYear.Jan1)
 
+                    BackColor = Nothing
                     For c = 0 To StatusList.Count - 1
                         If TName = StatusList(c) Then
                             BackColor = StatusColor(c)
@@ -1056,6 +1057,8 @@ Public Class Form8
             If RadioButton2.Checked = True And ganttcheck.Checked = True Then
 
                 StNum = 0
+                ' TodayCol1 stays -1 when no column holds today.
+                TodayCol1 = -1
 
                 ' Each month gets exactly three columns. Months 11 and 12 of one year plus months
                 ' 1 and 2 of the next give 12 columns.
@@ -1180,7 +1183,8 @@ Public Class Form8
                         Next
                         'Year
                     Next
-                    DataGridView1.Columns.Item(TodayCol1 + 11).DefaultCellStyle.BackColor = Color.LightYellow
+                    If TodayCol1 >= 0 Then DataGridView1.Columns.Item(TodayCol1 + 11).DefaultCellStyle.BackColor = Color.LightYellow
+                    BackColor = Nothing
                     For c = 0 To StatusList.Count - 1
                         If TName = StatusList(c) Then
                             BackColor = StatusColor(c)

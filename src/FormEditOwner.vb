@@ -34,6 +34,7 @@ Public Class FormEditOwner
 
         Else
             WDir = DirectCast(regkey.GetValue("string"), String)
+            regkey.Close()
 
             Dim cf() As String
 
@@ -65,6 +66,12 @@ Public Class FormEditOwner
     Private Sub SaveButton_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
 
         Dim Data As String
+
+        ' Without a data folder at load there is no file to write.
+        If OwnerFile = "" Then
+            MsgBox("データフォルダーを指定してください")
+            Exit Sub
+        End If
 
         ' Overwrites the whole file in the same default encoding the load reads.
         Dim sw_O As New StreamWriter(OwnerFile, False, System.Text.Encoding.Default)

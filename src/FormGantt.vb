@@ -148,8 +148,8 @@ Public Class FormGantt
         ' アクション一覧の配列番号をつけ、DataGridView1に格納
         For Each ActionPath In Action
             ' Only .txt files whose names contain neither "(" nor "コピー" are read as actions.
-            If ActionPath.Contains("(") = False _
-            And ActionPath.Contains("コピー") = False _
+            If Path.GetFileName(ActionPath).Contains("(") = False _
+            And Path.GetFileName(ActionPath).Contains("コピー") = False _
             And ActionPath.Contains(".txt") Then ' フォルダを検索するため拡張子を見ている
 
                 Dim ActionList As New ArrayList
@@ -175,7 +175,7 @@ Public Class FormGantt
 
                 ' This is the file name without its extension. It becomes the action's ID, and the
                 ' task name goes in the parent ID column.
-                Dim ActionFile() As String = Split(Split(ActionPath, ".")(0), Path.DirectorySeparatorChar)
+                Dim ActionFile() As String = Split(Path.ChangeExtension(ActionPath, Nothing), Path.DirectorySeparatorChar)
                 Dim CountArray As Integer = ActionFile.Count - 1
                 Dim ProjectTitle As String = ActionList(0)
 
@@ -289,7 +289,7 @@ Public Class FormGantt
 
                     ' Empty cells are written as a single space inside quotes, so every row has
                     ' the same number of fields.
-                    If DataGridView1.Rows(x).Cells(i).Value = Nothing Then
+                    If Convert.ToString(DataGridView1.Rows(x).Cells(i).Value) = "" Then
                         Word = " "
                     Else
                         Word = DataGridView1.Rows(x).Cells(i).Value.ToString
@@ -639,7 +639,7 @@ Public Class FormGantt
     Private Sub datagridview1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) _
         Handles DataGridView1.KeyDown
         ' The Delete key moves the item to the trash without the confirmation the menus ask for.
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso DataGridView1.CurrentRow IsNot Nothing Then
             '----------タスク名、操作件名をクリックした行から読み込む----------
 
             Dim rndx As Integer = DataGridView1.CurrentRow.Index()
@@ -668,9 +668,8 @@ Public Class FormGantt
     Private Sub DataGridView1_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseClick
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
             If e.Button = MouseButtons.Right Then
-                ' Selecting the cell does not move CurrentCell, so the menu handlers act on
-                ' CurrentRow.
-                Me.DataGridView1(e.ColumnIndex, e.RowIndex).Selected = True
+                ' The clicked cell becomes current, so the menu handlers act on its row.
+                Me.DataGridView1.CurrentCell = Me.DataGridView1(e.ColumnIndex, e.RowIndex)
                 Me.DataGridView1.ContextMenuStrip = Me.ContextMenuStrip1
             End If
         End If
@@ -904,10 +903,10 @@ Public Class FormGantt
                     For Each p1 As String In Directory.GetFiles(pPath, "*.*", SearchOption.TopDirectoryOnly)
                         ' Only .txt files whose names contain none of "(", "コピー", "-" or "[" are
                         ' listed as tasks. ShowAction skips only "(" and "コピー".
-                        If p1.Contains("(") = False _
-                          And p1.Contains("コピー") = False _
-                          And p1.Contains("-") = False _
-                          And p1.Contains("[") = False _
+                        If Path.GetFileName(p1).Contains("(") = False _
+                          And Path.GetFileName(p1).Contains("コピー") = False _
+                          And Path.GetFileName(p1).Contains("-") = False _
+                          And Path.GetFileName(p1).Contains("[") = False _
                           And p1.Contains(".txt") Then ' フォルダを検索するため拡張子を見ている
 
                             Dim checkstream2 As StreamReader
@@ -922,10 +921,9 @@ Public Class FormGantt
                             checkstream2.Close()
 
                             LineCount = ProjectList.Count - 1
-                            ' This takes the text before the first "." in the full path and then
-                            ' its last "\" part. For "...\project\P\name.txt" that gives "name". A
-                            ' "." earlier in the path would cut the name short.
-                            Dim ProjectPath() As String = Split(Split(p1, ".")(0), Path.DirectorySeparatorChar)
+                            ' This takes the full path without its extension and then its last
+                            ' "\" part. For "...\project\P\name.txt" that gives "name".
+                            Dim ProjectPath() As String = Split(Path.ChangeExtension(p1, Nothing), Path.DirectorySeparatorChar)
 
                             j = ProjectPath.Count - 1
 
@@ -1014,6 +1012,7 @@ Public Class FormGantt
 
                     gantt = System.Convert.ToString(DataGridView1(4, y).Value)
 
+                    color1 = Nothing
                     For j = 0 To StatusList.Count - 1
                         If gantt = StatusList(j) Then
                             color1 = StatusColor(j)
@@ -1021,8 +1020,7 @@ Public Class FormGantt
                         End If
                     Next
 
-                    ' color1 is not reset per row. A status that is missing from status.txt keeps
-                    ' the previous row's colour, and before any match it is Nothing, so no case
+                    ' A status that is missing from status.txt leaves color1 Nothing, so no case
                     ' applies.
                     Select Case color1
                         Case = "Red"
@@ -1117,6 +1115,7 @@ Public Class FormGantt
                             ' so columns 12 to 14 are filled.
                             s2 = DateDiff("d", CDate(t1), CDate(date1))
                             m2 = DateDiff("d", CDate(date2), CDate(t2))
+                            color1 = Nothing
                             For j = 0 To StatusList.Count - 1
                                 If gantt = StatusList(j) Then
                                     color1 = StatusColor(j)
@@ -1193,6 +1192,7 @@ Public Class FormGantt
 
                     If RadioButton2.Checked And ganttcheck.Checked Then
                         i = 0
+                        l1 = -1
                         mday = "1-10"
                         Dim mday2() As String = {"1-10", "11-20", "21-31"}
 
@@ -1247,7 +1247,7 @@ Public Class FormGantt
                                         ' j1=2, since 25 > 20 and 25 <= 33.
                                         If d > j1 * 10 And d <= (j1 + 1) * j Then
                                             ' l1 remembers today's segment for the yellow column.
-                                            ' It stays 0 until a header segment contains today.
+                                            ' It stays -1 when no header segment contains today.
                                             l1 = i
                                             DataGridView1.Columns(i + 10).HeaderCell.Style.ForeColor = Color.Red
                                         End If
@@ -1329,11 +1329,12 @@ Public Class FormGantt
 
                             ' This colours today's segment column, found in the header loop. It is
                             ' reapplied once per row.
-                            DataGridView1.Columns(l1 + 10).DefaultCellStyle.BackColor = Color.LightYellow
+                            If l1 >= 0 Then DataGridView1.Columns(l1 + 10).DefaultCellStyle.BackColor = Color.LightYellow
 
 
                             ' 入力可能なタスクの場合開始日終了日を入れる
 
+                            color1 = Nothing
                             For j = 0 To StatusList.Count - 1
                                 If gantt = StatusList(j) Then
                                     color1 = StatusColor(j)

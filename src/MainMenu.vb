@@ -29,6 +29,7 @@ Public Class MainMenu
         If Not regkey Is Nothing Then
             WDir = regkey.GetValue("string")
             TextBox1.Text = WDir
+            regkey.Close()
             'serial reg load
             regkey = Registry.CurrentUser.OpenSubKey("Software\ps_lite\Serial", False)
             If Not regkey Is Nothing Then
@@ -80,7 +81,7 @@ Public Class MainMenu
                     For Each filename In files
                         'コピー　or ( の文字が入ったファイルは削除
                         'コピー途中のデータのため
-                        If filename.Contains("(") Or filename.Contains("コピー") Or filename.Contains("-") Or filename.Contains("[") Then
+                        If Path.GetFileName(filename).Contains("(") Or Path.GetFileName(filename).Contains("コピー") Or Path.GetFileName(filename).Contains("-") Or Path.GetFileName(filename).Contains("[") Then
                             File.Delete(filename)
                         End If
                         Dim aa() As String
@@ -165,8 +166,7 @@ Public Class MainMenu
                             Exit Sub
                     End Select
 
-                    ' Creation errors are swallowed, and the chosen path is still saved to the
-                    ' registry below.
+                    ' When creation fails, the error is shown and the chosen path is not saved.
                     Try
                         'Datafolder data create
                         Directory.CreateDirectory(Datafolderbroser.SelectedPath & "\config")
@@ -191,7 +191,8 @@ Public Class MainMenu
                         sw.Close()
 
                     Catch ex As Exception
-
+                        MsgBox(ex.Message)
+                        Exit Sub
                     End Try
                 End If
             End If
@@ -300,6 +301,7 @@ Public Class MainMenu
             While sr.Peek() <> -1
                 line = sr.ReadLine()
                 ブックマークToolStripMenuItem.DropDown.Items.Add(line)
+                RemoveHandler ブックマークToolStripMenuItem.DropDownItemClicked, AddressOf Me.Menustrip1_click
                 AddHandler ブックマークToolStripMenuItem.DropDownItemClicked, AddressOf Me.Menustrip1_click
             End While
             sr.Close()
@@ -307,6 +309,7 @@ Public Class MainMenu
         End If
 
         Dim sr2 As StreamReader
+        BookArray.Clear()
         If File.Exists(BookFile) Then
             sr2 = New StreamReader(BookFile, Encoding.Default)
             While sr2.Peek() <> -1

@@ -84,9 +84,10 @@ Module Module1
 
         ' Actions never set OrgDir. A Nothing string equals "" in VB, so for an action only its
         ' .txt file is copied, and its attachment folder is not.
+        ' A folder that does not exist is left out, as DeleteProject does.
         If OrgDir <> "" And OrgAttachDir <> "" Then
-            My.Computer.FileSystem.CopyDirectory(OrgDir, NewDir, True)
-            My.Computer.FileSystem.CopyDirectory(OrgAttachDir, NewAttachDir, True)
+            If Directory.Exists(OrgDir) Then My.Computer.FileSystem.CopyDirectory(OrgDir, NewDir, True)
+            If Directory.Exists(OrgAttachDir) Then My.Computer.FileSystem.CopyDirectory(OrgAttachDir, NewAttachDir, True)
         End If
 
     End Sub
@@ -243,6 +244,7 @@ Module Module1
             Do While objReader.Peek() <> -1
                 SummaryArray.Add(objReader.ReadLine)
             Loop
+            objReader.Close()
 
             'write report
             Dim writer As New StreamWriter(ReportFileName, False, Encoding.Default)
@@ -281,6 +283,7 @@ Module Module1
                     Do While objReader2.Peek() <> -1
                         SummaryArray.Add(objReader2.ReadLine)
                     Loop
+                    objReader2.Close()
 
                     writer.WriteLine()
                     writer.WriteLine()
@@ -305,11 +308,10 @@ Module Module1
                     SearchList = "オーナー"
 
                     Dim sFile As String = TargetFile
-                    Data2 = Split(sFile, ".")
                     ' Derives the task name from its file path, e.g. "C:\w\project\P1\T1.txt"
-                    ' splits on "." to "C:\w\project\P1\T1", then on "\" to its last part "T1".
-                    ' The task's actions are then read from the folder project\P1\T1.
-                    Data2 = Split(Data2(0), Path.DirectorySeparatorChar)
+                    ' loses its extension to "C:\w\project\P1\T1", then splits on "\" to its last
+                    ' part "T1". The task's actions are then read from the folder project\P1\T1.
+                    Data2 = Split(Path.ChangeExtension(sFile, Nothing), Path.DirectorySeparatorChar)
                     Dim Num As Integer = Data2.Count() - 1
                     Dim sFiles As String() = Directory.GetFiles(WDir1 & "\project\" & PName1 & "\" & Data2(Num), "*.txt", SearchOption.TopDirectoryOnly)
 
@@ -326,6 +328,7 @@ Module Module1
                             Do While objReader3.Peek() <> -1
                                 SummaryArray2.Add(objReader3.ReadLine)
                             Loop
+                            objReader3.Close()
 
                             For k = 0 To Owner.Count - 1
                                 For j = 0 To Status.Count - 1
@@ -383,7 +386,8 @@ Module Module1
                         Next
                         ' Each status total is shown as a percentage of all counted actions, e.g.
                         ' 3 of 8 gives 37.5, rounded away from zero to 38.
-                        SumPercent = Math.Round((sum / maxSum) * 100, 0, MidpointRounding.AwayFromZero)
+                        ' With no counted action every status shows 0%.
+                        SumPercent = If(maxSum = 0, 0, Math.Round((sum / maxSum) * 100, 0, MidpointRounding.AwayFromZero))
                         SearchList2 = sum.ToString
                         SearchList3 = SumPercent.ToString
                         SearchList = SearchList & vbTab & vbTab & SearchList2 & "(" & SearchList3 & "%)"
@@ -451,10 +455,12 @@ Module Module1
         Do While Summary.Peek() <> -1
             SummaryArray.Add(Summary.ReadLine)
         Loop
+        Summary.Close()
 
         Do While Summary2.Peek() <> -1
             SummaryArray2.Add(Summary2.ReadLine)
         Loop
+        Summary2.Close()
 
         writer.WriteLine("------------------------------------------------------------------------------------------------")
         SearchList = "中分類: " + SummaryArray(0)

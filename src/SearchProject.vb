@@ -88,9 +88,9 @@ Public Class SearchProject
             MsgBox("データフォルダーを指定してください")
         Else
             WDir = DirectCast(FR.GetValue("string"), String)
+            FR.Close()
 
             Dim ConfigDir As String
-            Dim ProjectDir As String
             Dim AttachedDir As String
             ConfigDir = WDir & "\config"
             ProjectDir = WDir & "\project"
@@ -163,8 +163,8 @@ Public Class SearchProject
         '右クリックされた時はヘッダーならFalse、それ以外ならフォーカス
         If (e.RowIndex >= 0) AndAlso (e.ColumnIndex >= 0) Then
             If e.Button = MouseButtons.Right Then
-                '右クリックされたときの処理…のはずだけどこういう場合はMouseDownの方が向いていそう
-                DataGridView1(e.ColumnIndex, e.RowIndex).Selected = True
+                ' The clicked cell becomes current, so the menu items act on its row.
+                DataGridView1.CurrentCell = DataGridView1(e.ColumnIndex, e.RowIndex)
                 DataGridView1.ContextMenuStrip = ContextMenuStrip1
             End If
         End If
@@ -273,7 +273,7 @@ Public Class SearchProject
     Private Sub datagridview1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
         ' The Delete key moves the project to the bin without the confirmation that the menu items
         ' ask for.
-        If (e.KeyCode = Keys.Delete) Then
+        If (e.KeyCode = Keys.Delete) AndAlso DataGridView1.CurrentRow IsNot Nothing Then
             Dim r As Integer = DataGridView1.CurrentRow.Index
             TAName = Convert.ToString(DataGridView1(0, r).Value)
             If TAName <> "" Then
@@ -324,7 +324,7 @@ Public Class SearchProject
             For rows = 0 To DataGridView1.Rows.Count - 1
                 For cols = 1 To DataGridView1.Columns.Count - 1
                     ' An empty cell is written as a single space.
-                    If (DataGridView1.Rows(rows).Cells(cols).Value) = Nothing Then
+                    If Convert.ToString(DataGridView1.Rows(rows).Cells(cols).Value) = "" Then
                         MyValue = " "
                     Else
                         MyValue = DataGridView1.Rows(rows).Cells(cols).Value.ToString
@@ -394,13 +394,11 @@ Public Class SearchProject
 
         For Each File In Ar
             FileName = File
-            ' The test runs on the full path, not just the file name, so a data folder whose path
-            ' holds "(", "-", "[" or "コピー" hides every project. Files whose names carry these
-            ' marks are left out of the list.
-            If Not (FileName.Contains("(") Or FileName.Contains("コピー") Or FileName.Contains("-") Or FileName.Contains("[")) Then
+            ' Files whose names carry "(", "-", "[" or "コピー" are left out of the list.
+            If Not (Path.GetFileName(FileName).Contains("(") Or Path.GetFileName(FileName).Contains("コピー") Or Path.GetFileName(FileName).Contains("-") Or Path.GetFileName(FileName).Contains("[")) Then
                 If FileName.Contains(".txt") Then
                     Dim conList As New ArrayList
-                    Dim SR As New StreamReader(FileName, Encoding.Default, False)
+                    Using SR As New StreamReader(FileName, Encoding.Default, False)
                     'リストに書き出し 
                     While SR.Peek() <> -1
                         conList.Add(SR.ReadLine())
@@ -434,10 +432,9 @@ Public Class SearchProject
                         ' because this loop body never runs.
                         For i = 15 To mymaxInd
                             If (CStr(conList(i)).Contains(Keyword1.Text) Or TitleS.Contains(Keyword1.Text)) Then
-                                ' This takes the text before the first "." in the whole path, then
-                                ' its last "\" part. For example, "C:\data\project\p012.txt" gives
-                                ' "p012". A "." in a folder name would cut the ID short.
-                                Dim ArX As String() = Split(Split(FileName, ".")(0), Path.DirectorySeparatorChar)
+                                ' This takes the whole path without its extension, then its last
+                                ' "\" part. For example, "C:\data\project\p012.txt" gives "p012".
+                                Dim ArX As String() = Split(Path.ChangeExtension(FileName, Nothing), Path.DirectorySeparatorChar)
                                 Dim listIndex As Integer = (ArX.Count) - 1
                                 Dim ATRow As Integer
                                 ATRow = CheckAttached(WDir, ArX(listIndex), "", "", 1)
@@ -450,7 +447,7 @@ Public Class SearchProject
                             End If
                         Next
                     End If
-                    SR.Close()
+                    End Using
                 End If
             End If
         Next
@@ -476,8 +473,8 @@ Public Class SearchProject
                 DataGridView1(j, i).Style.BackColor = Color.FromArgb(245, 188, 169)
             Next
 
-            ' Status is declared outside the row loop, so a status not listed in status.txt keeps
-            ' the colour of the previous row.
+            ' A status not listed in status.txt leaves Status Nothing and the default colour.
+            Status = Nothing
             For k = 0 To StatusList.Count - 1 'ループ1開始
                 If StatusString = StatusList.Item(k) Then
                     Status = StatusColor.Item(k)
@@ -590,6 +587,7 @@ Public Class SearchProject
                 ' are then filled, six days inclusive.
                 En = DateDiff("d", DtE, DtEMax)
 
+                Status = Nothing
                 For k = 0 To StatusList.Count - 1 'ループ1開始
                     If StatusString = StatusList.Item(k) Then
                         Status = StatusColor.Item(k)
@@ -682,7 +680,7 @@ Public Class SearchProject
             Dim M1 As Integer
             Dim M2 As Integer
             Dim d2 As Integer
-            Dim JunN As Integer
+            Dim JunN As Integer = -1
 
             ' In the first year the months run from the first start month to December, in the
             ' middle years from 1 to 12, and in the last year from January to the last end month.
@@ -730,7 +728,7 @@ Public Class SearchProject
                         DataGridView1.Columns(Jun2 + 9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
 
                         ' This marks the period that holds today, and JunN keeps that column for
-                        ' the light yellow fill below.
+                        ' the light yellow fill below. It stays -1 when no period holds today.
                         If i = Year1 And m = Mo1 And Day1 > (n1 * 10) And Day1 <= (n1 + 1) * d2 Then
                             JunN = Jun2
                             DataGridView1.Columns(Jun2 + 9).HeaderCell.Style.ForeColor = Color.Red
@@ -813,10 +811,11 @@ Public Class SearchProject
                     Next 'm end
                 Next 'i end
 
-                DataGridView1.Columns(JunN + 9).DefaultCellStyle.BackColor = Color.LightYellow
+                If JunN >= 0 Then DataGridView1.Columns(JunN + 9).DefaultCellStyle.BackColor = Color.LightYellow
 
                 StatusString = Convert.ToString(DataGridView1(3, ind3).Value)
 
+                Status = Nothing
                 For k = 0 To StatusList.Count - 1 'ループ1開始
                     If StatusString = StatusList.Item(k) Then
                         Status = StatusColor.Item(k)

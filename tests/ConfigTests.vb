@@ -16,6 +16,19 @@ Public Class ConfigTests
     End Sub
 
     <Fact>
+    Public Sub OwnerEditorOpenedWithoutADataFolderAsksForOneOnSave()
+        Using Data As New DataFolder()
+            DataFolder.WriteKey("WDir", Nothing)
+            OpenMain().Config.PerformClick()
+            Opened(Of ConfigMenu)().ButtonOwner.PerformClick()
+            Using Answers As New Modal()
+                Opened(Of FormEditOwner)().SaveButton.PerformClick()
+                Assert.Equal({"データフォルダーを指定してください"}, Answers.Texts)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub StatusEditorSavesNamesAndColours()
         Using Data As New DataFolder()
             OpenMain().Config.PerformClick()

@@ -32,6 +32,7 @@ Public Class Form8Tests
             All.Keyword1.Text = "仕様書"
             All.CloseProject.PerformClick()
             Assert.Equal("0", All.TextBox2.Text)
+            PressDelete(All.DataGridView1)
             All.CheckBox1.Checked = True
             All.CloseProject.PerformClick()
             Assert.Equal({"p_2"}, Column(All.DataGridView1, 0))

@@ -54,6 +54,11 @@ Public Class FormGanttTests
             View.StatusList1.Text = "close"
             View.search.PerformClick()
             Assert.Equal({"a_1"}, Column(View.DataGridView1, 0))
+            ' The Delete key on a list that nothing passes does nothing.
+            View.Keyword1.Text = "該当なし"
+            View.search.PerformClick()
+            PressDelete(View.DataGridView1)
+            Assert.True(File.Exists(Path.Combine(Data.Path, "project", "p_1.txt")))
         End Using
     End Sub
 
@@ -92,6 +97,8 @@ Public Class FormGanttTests
                 ReportFile = Directory.GetFiles(Path.Combine(Data.Path, "attached", "p_1"), "Report_*.txt").Single()
                 Assert.Equal(ReportFile, Opener.Opened())
             End Using
+            ' Every item file it read is closed again.
+            Assert.Empty(OpenFiles(Data.Path))
             Dim Report = File.ReadAllLines(ReportFile)
             Assert.Equal("大分類: 案件", Report(0))
             Assert.Contains("中分類: 作業", Report)
@@ -109,7 +116,7 @@ Public Class FormGanttTests
             Data.WriteItem("p_1/t_1", "作業")
             Data.WriteItem("p_1/t_1/a_1", "確認")
             Dim View = OpenView()
-            PickRow(View.DataGridView1, 2, View.コピーTopMenu)
+            RightClickRow(View.DataGridView1, 2, View.コピーMouseMenu)
             Dim Project = Path.Combine(Data.Path, "project", "p_1")
             Dim NewAction = Directory.GetFiles(Path.Combine(Project, "t_1"), "a_2*.txt").Single()
             Assert.Equal("確認", File.ReadAllLines(NewAction)(0))

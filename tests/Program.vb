@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports ps_lite
 
 ''' <summary>
@@ -64,6 +65,27 @@ Public Module Program
         Grid.CurrentCell = Grid(3, Row)
         Item.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' Right-clicks the row, as a user does, and picks the item from the menu that opens.
+    ''' </summary>
+    Public Sub RightClickRow(Grid As DataGridView, Row As Integer, Item As ToolStripMenuItem)
+        Dim Click As New DataGridViewCellMouseEventArgs(3, Row, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+        GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, {Click})
+        Item.PerformClick()
+    End Sub
+
+    Public Sub PressDelete(Grid As DataGridView)
+        GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, {New KeyEventArgs(Keys.Delete)})
+    End Sub
+
+    ''' <summary>
+    ''' The files below Folder that this process holds open, as /proc lists them.
+    ''' </summary>
+    Public Function OpenFiles(Folder As String) As String()
+        Dim Listing = Diagnostics.Process.Start(New ProcessStartInfo("ls", "-l /proc/" & Diagnostics.Process.GetCurrentProcess().Id & "/fd") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return Listing.StandardOutput.ReadToEnd().Split(vbLf).Where(Function(l) l.Contains(Folder)).ToArray()
+    End Function
 
     ''' <summary>
     ''' The grid's rows, their first columns joined with commas, in order: the files are listed in

@@ -13,9 +13,24 @@ Public Class SearchProjectTests
     End Sub
 
     <Fact>
+    Public Sub CreateListsTheFolderSetAfterTheScreenOpened()
+        Using Data As New DataFolder()
+            DataFolder.WriteKey("WDir", Nothing)
+            Dim Search = OpenSearch()
+            DataFolder.WriteKey("WDir", Data.Path)
+            Data.WriteItem("p_1", "既存案件")
+            Search.search.PerformClick()
+            Opened(Of CreateProject)().Close()
+            Assert.Equal({"p_1"}, Column(Search.DataGridView1, 0))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CopyMakesANewProjectWithTheSameContent()
         Using Data As New DataFolder()
             Dim Search = NewProject("複写案件")
+            ' A project whose attachment folder is gone is copied all the same.
+            Directory.Delete(Path.Combine(Data.Path, "attached", Column(Search.DataGridView1, 0)(0)))
             PickRow(Search.DataGridView1, 0, Search.コピーToolStripMenuItem1)
             Assert.Equal(2, Search.DataGridView1.RowCount)
             Dim Files = Directory.GetFiles(Path.Combine(Data.Path, "project"), "*.txt")
@@ -46,15 +61,17 @@ Public Class SearchProjectTests
     <Fact>
     Public Sub TrashMovesTheProjectToItsBakFile()
         Using Data As New DataFolder()
-            Dim Saved = Data.WriteItem("p_1", "捨てる案件")
+            Data.WriteItem("p_1", "捨てる案件")
+            Data.WriteItem("p_2", "捨てる案件")
             Dim Search = OpenSearch()
+            Dim Saved = Path.Combine(Data.Path, "project", Column(Search.DataGridView1, 0)(1) & ".txt")
             Using Answers As New Modal(DialogResult.Yes)
-                PickRow(Search.DataGridView1, 0, Search.削除ToolStripMenuItem1)
+                RightClickRow(Search.DataGridView1, 1, Search.削除ToolStripMenuItem)
                 Assert.Equal({"ゴミ箱に移動してよろしいですか？"}, Answers.Texts)
             End Using
             Assert.False(File.Exists(Saved))
             Assert.True(File.Exists(Path.ChangeExtension(Saved, ".bak")))
-            Assert.Equal(0, Search.DataGridView1.RowCount)
+            Assert.Equal(1, Search.DataGridView1.RowCount)
         End Using
     End Sub
 
@@ -85,6 +102,11 @@ Public Class SearchProjectTests
             Search.End1.Value = #2026-05-01#
             Search.CloseProject.PerformClick()
             Assert.Equal({"設計", "製造"}.OrderBy(Function(t) t), Titles())
+            ' The Delete key on a list that nothing passes does nothing.
+            Search.Keyword1.Text = "該当なし"
+            Search.CloseProject.PerformClick()
+            PressDelete(Search.DataGridView1)
+            Assert.Equal(3, Directory.GetFiles(Path.Combine(Data.Path, "project"), "*.txt").Length)
         End Using
     End Sub
 

@@ -12,12 +12,13 @@ Public Class DataFolder
     Private ReadOnly SavedSerial As Object
     Public ReadOnly Path As String
 
-    Public Sub New(Optional Serial As String = Nothing)
+    Public Sub New(Optional Serial As String = Nothing, Optional Suffix As String = "")
         SavedWDir = ReadKey("WDir")
         SavedSerial = ReadKey("Serial")
         Count += 1
-        ' No ".", "-", "(" or "[" in the path: the program filters and splits on them.
-        Path = IO.Path.Combine(IO.Path.GetTempPath(), "pslitetest_" & Diagnostics.Process.GetCurrentProcess().Id & "_" & Count)
+        ' The program filters and splits item file names on ".", "-", "(" and "[", which a Suffix
+        ' may put in the folder's own name.
+        Path = IO.Path.Combine(IO.Path.GetTempPath(), "pslitetest_" & Diagnostics.Process.GetCurrentProcess().Id & "_" & Count & Suffix)
         For Each Folder In {"config", "project", "attached"}
             Directory.CreateDirectory(IO.Path.Combine(Path, Folder))
         Next

@@ -31,12 +31,12 @@ Public Class TrashTests
             Dim RowOf = Function(Id As String) Grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells(0).Value = Id).Index
             ' Each status text takes the colour status.txt gives it.
             Assert.Equal({Color.Red, Color.Green}, {Grid(5, RowOf("p_1")).Style.ForeColor, Grid(5, RowOf("t_1")).Style.ForeColor})
-            PickRow(Grid, RowOf("p_1"), Trash.RecoverRightMouse)
+            RightClickRow(Grid, RowOf("p_1"), Trash.RecoverRightMouse)
             Assert.True(File.Exists(Project & ".txt"))
-            PickRow(Grid, RowOf("a_1"), Trash.RecoverRightMouse)
+            RightClickRow(Grid, RowOf("a_1"), Trash.RecoverRightMouse)
             Assert.True(File.Exists(Path.Combine(Project, "t_1", "a_1.txt")))
             Using Answers As New Modal(DialogResult.Yes)
-                PickRow(Grid, RowOf("t_1"), Trash.削除ToolStripMenuItem)
+                RightClickRow(Grid, RowOf("t_1"), Trash.削除ToolStripMenuItem)
             End Using
             Assert.False(Directory.Exists(Path.Combine(Project, "t_1")))
             Assert.False(File.Exists(Path.Combine(Project, "t_1.bak")))
@@ -46,6 +46,10 @@ Public Class TrashTests
                 Trash.CloseProject.PerformClick()
             End Using
             Assert.Equal("0", Trash.TextBox2.Text)
+            Using Answers As New Modal(DialogResult.Yes)
+                PressDelete(Grid)
+                Assert.Empty(Answers.Texts)
+            End Using
             Assert.Equal({"p_1", "p_1.txt"}, Directory.GetFileSystemEntries(Path.Combine(Data.Path, "project")).Select(Function(e) Path.GetFileName(e)).OrderBy(Function(n) n))
             Assert.Equal({"p_1"}, Directory.GetFileSystemEntries(Path.Combine(Data.Path, "attached")).Select(Function(e) Path.GetFileName(e)))
         End Using
