@@ -109,7 +109,8 @@ Public Class Form8
         'タスクすべてループし、それぞれアクションを表示
         For Each File In filenames
             '(が含まれない かつ .txtを含むもの
-            If (Not Path.GetFileName(File).Contains("(")) And (Not Path.GetFileName(File).Contains("コピー")) Then
+            Dim BaseName As String = Path.GetFileName(File)
+            If (Not BaseName.Contains("(")) And (Not BaseName.Contains("コピー")) Then
                 If File.Contains(".txt") Then
 
                     Dim Lin1 As New ArrayList
@@ -203,7 +204,8 @@ Public Class Form8
         'ふぁいるすべてループし、ないよう格納
         For Each File In filenames
             '(が含まれない かつ .txtを含むもの
-            If (Not Path.GetFileName(File).Contains("(")) And (Not Path.GetFileName(File).Contains("コピー")) Then
+            Dim BaseName As String = Path.GetFileName(File)
+            If (Not BaseName.Contains("(")) And (Not BaseName.Contains("コピー")) Then
                 If File.Contains(".txt") Then
 
                     Dim Lin1 As New ArrayList
@@ -769,7 +771,8 @@ Public Class Form8
         'ProjectDir下のファイ・フォルダをFor eachで全部取得ループ
         For Each File In ProjectDirs
             '(が含まれない かつ .txtを含むもの
-            If (Not Path.GetFileName(File).Contains("(")) And (Not Path.GetFileName(File).Contains("コピー")) And (Not Path.GetFileName(File).Contains("-")) And (Not Path.GetFileName(File).Contains("[")) Then
+            Dim BaseName As String = Path.GetFileName(File)
+            If (Not BaseName.Contains("(")) And (Not BaseName.Contains("コピー")) And (Not BaseName.Contains("-")) And (Not BaseName.Contains("[")) Then
                 If File.Contains(".txt") Then
 
                     'プロジェクトファイル

@@ -148,8 +148,9 @@ Public Class FormGantt
         ' アクション一覧の配列番号をつけ、DataGridView1に格納
         For Each ActionPath In Action
             ' Only .txt files whose names contain neither "(" nor "コピー" are read as actions.
-            If Path.GetFileName(ActionPath).Contains("(") = False _
-            And Path.GetFileName(ActionPath).Contains("コピー") = False _
+            Dim BaseName As String = Path.GetFileName(ActionPath)
+            If BaseName.Contains("(") = False _
+            And BaseName.Contains("コピー") = False _
             And ActionPath.Contains(".txt") Then ' フォルダを検索するため拡張子を見ている
 
                 Dim ActionList As New ArrayList
@@ -903,10 +904,11 @@ Public Class FormGantt
                     For Each p1 As String In Directory.GetFiles(pPath, "*.*", SearchOption.TopDirectoryOnly)
                         ' Only .txt files whose names contain none of "(", "コピー", "-" or "[" are
                         ' listed as tasks. ShowAction skips only "(" and "コピー".
-                        If Path.GetFileName(p1).Contains("(") = False _
-                          And Path.GetFileName(p1).Contains("コピー") = False _
-                          And Path.GetFileName(p1).Contains("-") = False _
-                          And Path.GetFileName(p1).Contains("[") = False _
+                        Dim BaseName As String = Path.GetFileName(p1)
+                        If BaseName.Contains("(") = False _
+                          And BaseName.Contains("コピー") = False _
+                          And BaseName.Contains("-") = False _
+                          And BaseName.Contains("[") = False _
                           And p1.Contains(".txt") Then ' フォルダを検索するため拡張子を見ている
 
                             Dim checkstream2 As StreamReader

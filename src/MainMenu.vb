@@ -81,7 +81,8 @@ Public Class MainMenu
                     For Each filename In files
                         'コピー　or ( の文字が入ったファイルは削除
                         'コピー途中のデータのため
-                        If Path.GetFileName(filename).Contains("(") Or Path.GetFileName(filename).Contains("コピー") Or Path.GetFileName(filename).Contains("-") Or Path.GetFileName(filename).Contains("[") Then
+                        Dim BaseName As String = Path.GetFileName(filename)
+                        If BaseName.Contains("(") Or BaseName.Contains("コピー") Or BaseName.Contains("-") Or BaseName.Contains("[") Then
                             File.Delete(filename)
                         End If
                         Dim aa() As String

@@ -395,7 +395,8 @@ Public Class SearchProject
         For Each File In Ar
             FileName = File
             ' Files whose names carry "(", "-", "[" or "コピー" are left out of the list.
-            If Not (Path.GetFileName(FileName).Contains("(") Or Path.GetFileName(FileName).Contains("コピー") Or Path.GetFileName(FileName).Contains("-") Or Path.GetFileName(FileName).Contains("[")) Then
+            Dim BaseName As String = Path.GetFileName(FileName)
+            If Not (BaseName.Contains("(") Or BaseName.Contains("コピー") Or BaseName.Contains("-") Or BaseName.Contains("[")) Then
                 If FileName.Contains(".txt") Then
                     Dim conList As New ArrayList
                     Using SR As New StreamReader(FileName, Encoding.Default, False)
