@@ -413,13 +413,13 @@ Public Class FormGantt
             Tyear = TAName.Substring(0, 1)
             If Tyear = "p" Then
                 新規TopMenu.Text = "中分類を新規作成"
-                新規TopMenu.BackColor = Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(245, Byte), Integer))
+                新規TopMenu.BackColor = Color.FromArgb(169, 208, 245)
             ElseIf Tyear = "t" Then
                 新規TopMenu.Text = "小分類を新規作成"
-                新規TopMenu.BackColor = Color.FromArgb(CType(CType(129, Byte), Integer), CType(CType(247, Byte), Integer), CType(CType(129, Byte), Integer))
+                新規TopMenu.BackColor = Color.FromArgb(129, 247, 129)
             ElseIf Tyear = "a" Then
                 新規TopMenu.Text = "小分類を新規作成"
-                新規TopMenu.BackColor = Color.FromArgb(CType(CType(129, Byte), Integer), CType(CType(247, Byte), Integer), CType(CType(129, Byte), Integer))
+                新規TopMenu.BackColor = Color.FromArgb(129, 247, 129)
             End If
         End If
     End Sub
@@ -438,13 +438,13 @@ Public Class FormGantt
             Tyear = TAName.Substring(0, 1)
             If Tyear = "p" Then
                 新規MouseMenu.Text = "中分類を新規作成"
-                新規MouseMenu.BackColor = Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(245, Byte), Integer))
+                新規MouseMenu.BackColor = Color.FromArgb(169, 208, 245)
             ElseIf Tyear = "t" Then
                 新規MouseMenu.Text = "小分類を新規作成"
-                新規MouseMenu.BackColor = Color.FromArgb(CType(CType(129, Byte), Integer), CType(CType(247, Byte), Integer), CType(CType(129, Byte), Integer))
+                新規MouseMenu.BackColor = Color.FromArgb(129, 247, 129)
             ElseIf Tyear = "a" Then
                 新規MouseMenu.Text = "小分類を新規作成"
-                新規MouseMenu.BackColor = Color.FromArgb(CType(CType(129, Byte), Integer), CType(CType(247, Byte), Integer), CType(CType(129, Byte), Integer))
+                新規MouseMenu.BackColor = Color.FromArgb(129, 247, 129)
             End If
         End If
     End Sub
@@ -997,17 +997,17 @@ Public Class FormGantt
                     Tyear = TAName.Substring(0, 1)
                     If Tyear = "p" Then
                         For i = 0 To 9
-                            DataGridView1(i, y).Style.BackColor = Color.FromArgb(CType(CType(245, Byte), Integer), CType(CType(188, Byte), Integer), CType(CType(169, Byte), Integer))
+                            DataGridView1(i, y).Style.BackColor = Color.FromArgb(245, 188, 169)
                         Next
-                        DataGridView1(3, y).Style.BackColor = Color.FromArgb(CType(CType(245, Byte), Integer), CType(CType(188, Byte), Integer), CType(CType(169, Byte), Integer))
+                        DataGridView1(3, y).Style.BackColor = Color.FromArgb(245, 188, 169)
 
                     ElseIf Tyear = "t" Then
                         For i = 0 To 9
-                            DataGridView1(i, y).Style.BackColor = Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(245, Byte), Integer))
+                            DataGridView1(i, y).Style.BackColor = Color.FromArgb(169, 208, 245)
                         Next
                     ElseIf Tyear = "a" Then
                         For i = 0 To 9
-                            DataGridView1(i, y).Style.BackColor = Color.FromArgb(CType(CType(129, Byte), Integer), CType(CType(247, Byte), Integer), CType(CType(129, Byte), Integer))
+                            DataGridView1(i, y).Style.BackColor = Color.FromArgb(129, 247, 129)
 
                         Next
                     End If

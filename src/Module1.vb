@@ -203,9 +203,7 @@ Module Module1
         Dim ReportFileName As String
 
         DtNow = DateTime.Now
-        Dim DtNowString As String = DtNow.ToString
-
-        DtNowString = DtNow.ToString.Replace("/", "")
+        Dim DtNowString As String = DtNow.ToString.Replace("/", "")
         DtNowString = DtNowString.Replace(":", "").Replace(" ", "_")
 
         FullFileName = WDir1 & "\project\" & PName1 & ".txt"
@@ -307,11 +305,10 @@ Module Module1
                     'create header
                     SearchList = "オーナー"
 
-                    Dim sFile As String = TargetFile
                     ' Derives the task name from its file path, e.g. "C:\w\project\P1\T1.txt"
                     ' loses its extension to "C:\w\project\P1\T1", then splits on "\" to its last
                     ' part "T1". The task's actions are then read from the folder project\P1\T1.
-                    Data2 = Split(Path.ChangeExtension(sFile, Nothing), Path.DirectorySeparatorChar)
+                    Data2 = Split(Path.ChangeExtension(TargetFile, Nothing), Path.DirectorySeparatorChar)
                     Dim Num As Integer = Data2.Count() - 1
                     Dim sFiles As String() = Directory.GetFiles(WDir1 & "\project\" & PName1 & "\" & Data2(Num), "*.txt", SearchOption.TopDirectoryOnly)
 
@@ -414,8 +411,7 @@ Module Module1
             writer.WriteLine()
             writer.Close()
 
-            Dim x As Object = ReportFileName
-            Return x
+            Return ReportFileName
 
         End If
 
@@ -505,8 +501,7 @@ Module Module1
             Count = 0
         End If
 
-        Dim x As Object = Count
-        Return x
+        Return Count
     End Function
 
     Public Function FindAttached(WDir1 As String, PName1 As String, TName1 As String, AName1 As String, Type1 As Integer, keyword1 As String)
@@ -537,8 +532,7 @@ Module Module1
         End If
 
         ' Returns 1 if any file matched and 0 otherwise, including when the folder does not exist.
-        Dim x As Object = i
-        Return x
+        Return i
 
     End Function
 
