@@ -34,7 +34,7 @@ Partial Class CreateProject
         Me.StatusList = New System.Windows.Forms.ComboBox()
         Me.OwnerList = New System.Windows.Forms.ComboBox()
         Me.SaveButton = New System.Windows.Forms.Button()
-        Me.CloseButton = New System.Windows.Forms.Button()
+        Me.MailButton = New System.Windows.Forms.Button()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.TabControl1 = New System.Windows.Forms.TabControl()
@@ -162,17 +162,17 @@ Partial Class CreateProject
         Me.SaveButton.Text = "保存"
         Me.SaveButton.UseVisualStyleBackColor = False
         '
-        'CloseButton
+        'MailButton
         '
-        Me.CloseButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
-        Me.CloseButton.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CloseButton.ForeColor = System.Drawing.Color.White
-        Me.CloseButton.Location = New System.Drawing.Point(554, 136)
-        Me.CloseButton.Name = "CloseButton"
-        Me.CloseButton.Size = New System.Drawing.Size(264, 54)
-        Me.CloseButton.TabIndex = 18
-        Me.CloseButton.Text = "メール"
-        Me.CloseButton.UseVisualStyleBackColor = False
+        Me.MailButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
+        Me.MailButton.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.MailButton.ForeColor = System.Drawing.Color.White
+        Me.MailButton.Location = New System.Drawing.Point(554, 136)
+        Me.MailButton.Name = "MailButton"
+        Me.MailButton.Size = New System.Drawing.Size(264, 54)
+        Me.MailButton.TabIndex = 18
+        Me.MailButton.Text = "メール"
+        Me.MailButton.UseVisualStyleBackColor = False
         '
         'Label9
         '
@@ -390,7 +390,7 @@ Partial Class CreateProject
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.Label9)
-        Me.Controls.Add(Me.CloseButton)
+        Me.Controls.Add(Me.MailButton)
         Me.Controls.Add(Me.SaveButton)
         Me.Controls.Add(Me.OwnerList)
         Me.Controls.Add(Me.StatusList)
@@ -425,7 +425,7 @@ Partial Class CreateProject
     Friend WithEvents StatusList As ComboBox
     Friend WithEvents OwnerList As ComboBox
     Friend WithEvents SaveButton As Button
-    Friend WithEvents CloseButton As Button
+    Friend WithEvents MailButton As Button
     Friend WithEvents Label9 As Label
     Friend WithEvents PictureBox1 As PictureBox
     Friend WithEvents PictureBox2 As PictureBox

@@ -218,7 +218,7 @@ Public Class CreateProject
         End If
     End Sub
 
-    Private Sub CloseButton_Click(sender As Object, e As EventArgs) Handles CloseButton.Click
+    Private Sub MailButton_Click(sender As Object, e As EventArgs) Handles MailButton.Click
         Dim ToAdd As String = "", Title As String = ""
         Dim Detail2 As String = ""
         ToAdd = ""

@@ -40,7 +40,7 @@ Partial Class Form10
         Me.DataGridViewButtonColumn4 = New System.Windows.Forms.DataGridViewButtonColumn()
         Me.DataGridViewButtonColumn6 = New System.Windows.Forms.DataGridViewButtonColumn()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.CloseProject = New System.Windows.Forms.Button()
+        Me.EmptyTrashButton = New System.Windows.Forms.Button()
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -160,17 +160,17 @@ Partial Class Form10
         Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
         Me.DataGridViewTextBoxColumn1.ReadOnly = True
         '
-        'CloseProject
+        'EmptyTrashButton
         '
-        Me.CloseProject.BackColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
-        Me.CloseProject.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CloseProject.ForeColor = System.Drawing.SystemColors.Window
-        Me.CloseProject.Location = New System.Drawing.Point(586, 5)
-        Me.CloseProject.Name = "CloseProject"
-        Me.CloseProject.Size = New System.Drawing.Size(264, 62)
-        Me.CloseProject.TabIndex = 38
-        Me.CloseProject.Text = "ゴミ箱を空にする"
-        Me.CloseProject.UseVisualStyleBackColor = False
+        Me.EmptyTrashButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
+        Me.EmptyTrashButton.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.EmptyTrashButton.ForeColor = System.Drawing.SystemColors.Window
+        Me.EmptyTrashButton.Location = New System.Drawing.Point(586, 5)
+        Me.EmptyTrashButton.Name = "EmptyTrashButton"
+        Me.EmptyTrashButton.Size = New System.Drawing.Size(264, 62)
+        Me.EmptyTrashButton.TabIndex = 38
+        Me.EmptyTrashButton.Text = "ゴミ箱を空にする"
+        Me.EmptyTrashButton.UseVisualStyleBackColor = False
         '
         'DataGridView1
         '
@@ -308,7 +308,7 @@ Partial Class Form10
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.PictureBox2)
-        Me.Controls.Add(Me.CloseProject)
+        Me.Controls.Add(Me.EmptyTrashButton)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "Form10"
         Me.Text = "ゴミ箱"
@@ -334,7 +334,7 @@ Partial Class Form10
     Friend WithEvents DataGridViewButtonColumn4 As DataGridViewButtonColumn
     Friend WithEvents DataGridViewButtonColumn6 As DataGridViewButtonColumn
     Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
-    Friend WithEvents CloseProject As Button
+    Friend WithEvents EmptyTrashButton As Button
     Friend WithEvents DataGridView1 As DataGridView
     Friend WithEvents TextBox2 As TextBox
     Friend WithEvents Label1 As Label

@@ -316,7 +316,7 @@ Public Class Form10
         Call ShowDG1()
     End Sub
 
-    Private Sub CloseProject_Click(sender As Object, e As EventArgs) Handles CloseProject.Click
+    Private Sub EmptyTrashButton_Click(sender As Object, e As EventArgs) Handles EmptyTrashButton.Click
         Dim Res As DialogResult = MessageBox.Show("削除してよろしいですか？",
          "確認",
          MessageBoxButtons.YesNo,

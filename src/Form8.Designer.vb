@@ -64,7 +64,7 @@ Partial Class Form8
         Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.CloseProject = New System.Windows.Forms.Button()
+        Me.RefreshButton = New System.Windows.Forms.Button()
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.変更ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.コピーToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -420,17 +420,17 @@ Partial Class Form8
         Me.Column7.Name = "Column7"
         Me.Column7.Width = 35
         '
-        'CloseProject
+        'RefreshButton
         '
-        Me.CloseProject.BackColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
-        Me.CloseProject.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CloseProject.ForeColor = System.Drawing.SystemColors.Window
-        Me.CloseProject.Location = New System.Drawing.Point(755, 34)
-        Me.CloseProject.Name = "CloseProject"
-        Me.CloseProject.Size = New System.Drawing.Size(264, 62)
-        Me.CloseProject.TabIndex = 30
-        Me.CloseProject.Text = "再表示"
-        Me.CloseProject.UseVisualStyleBackColor = False
+        Me.RefreshButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
+        Me.RefreshButton.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RefreshButton.ForeColor = System.Drawing.SystemColors.Window
+        Me.RefreshButton.Location = New System.Drawing.Point(755, 34)
+        Me.RefreshButton.Name = "RefreshButton"
+        Me.RefreshButton.Size = New System.Drawing.Size(264, 62)
+        Me.RefreshButton.TabIndex = 30
+        Me.RefreshButton.Text = "再表示"
+        Me.RefreshButton.UseVisualStyleBackColor = False
         '
         'ContextMenuStrip1
         '
@@ -574,7 +574,7 @@ Partial Class Form8
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.group1)
         Me.Controls.Add(Me.DataGridView1)
-        Me.Controls.Add(Me.CloseProject)
+        Me.Controls.Add(Me.RefreshButton)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "Form8"
@@ -613,7 +613,7 @@ Partial Class Form8
     Friend WithEvents Label2 As Label
     Friend WithEvents Label1 As Label
     Friend WithEvents DataGridView1 As DataGridView
-    Friend WithEvents CloseProject As Button
+    Friend WithEvents RefreshButton As Button
     Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
     Friend WithEvents 変更ToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents MenuStrip1 As MenuStrip

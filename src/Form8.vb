@@ -72,9 +72,9 @@ Public Class Form8
             ' before the call below.
             ModifyBox.SelectedIndex = 0
 
-            ' Pressing Enter in the search boxes triggers CloseProject, which refreshes the grid.
+            ' Pressing Enter in the search boxes triggers RefreshButton, which refreshes the grid.
             ' Typing a keyword alone does not refresh.
-            Me.AcceptButton = CloseProject
+            Me.AcceptButton = RefreshButton
             ShowDG1()
         End If
     End Sub
@@ -620,7 +620,7 @@ Public Class Form8
         End If
     End Sub
 
-    Private Sub CloseProject_Click(sender As Object, e As EventArgs) Handles CloseProject.Click
+    Private Sub RefreshButton_Click(sender As Object, e As EventArgs) Handles RefreshButton.Click
         ShowDG1()
     End Sub
 

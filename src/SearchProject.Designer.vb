@@ -39,8 +39,8 @@ Partial Class SearchProject
         Me.Label6 = New System.Windows.Forms.Label()
         Me.RadioButton2 = New System.Windows.Forms.RadioButton()
         Me.RadioButton1 = New System.Windows.Forms.RadioButton()
-        Me.search = New System.Windows.Forms.Button()
-        Me.CloseProject = New System.Windows.Forms.Button()
+        Me.CreateButton = New System.Windows.Forms.Button()
+        Me.RefreshButton = New System.Windows.Forms.Button()
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -207,29 +207,29 @@ Partial Class SearchProject
         Me.RadioButton1.Text = "日"
         Me.RadioButton1.UseVisualStyleBackColor = True
         '
-        'search
+        'CreateButton
         '
-        Me.search.BackColor = System.Drawing.Color.FromArgb(CType(CType(245, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(169, Byte), Integer))
-        Me.search.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.search.ForeColor = System.Drawing.SystemColors.Window
-        Me.search.Location = New System.Drawing.Point(772, 32)
-        Me.search.Name = "search"
-        Me.search.Size = New System.Drawing.Size(264, 62)
-        Me.search.TabIndex = 1
-        Me.search.Text = "案件作成"
-        Me.search.UseVisualStyleBackColor = False
+        Me.CreateButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(245, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(169, Byte), Integer))
+        Me.CreateButton.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.CreateButton.ForeColor = System.Drawing.SystemColors.Window
+        Me.CreateButton.Location = New System.Drawing.Point(772, 32)
+        Me.CreateButton.Name = "CreateButton"
+        Me.CreateButton.Size = New System.Drawing.Size(264, 62)
+        Me.CreateButton.TabIndex = 1
+        Me.CreateButton.Text = "案件作成"
+        Me.CreateButton.UseVisualStyleBackColor = False
         '
-        'CloseProject
+        'RefreshButton
         '
-        Me.CloseProject.BackColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
-        Me.CloseProject.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CloseProject.ForeColor = System.Drawing.SystemColors.Window
-        Me.CloseProject.Location = New System.Drawing.Point(772, 103)
-        Me.CloseProject.Name = "CloseProject"
-        Me.CloseProject.Size = New System.Drawing.Size(264, 62)
-        Me.CloseProject.TabIndex = 2
-        Me.CloseProject.Text = "再表示"
-        Me.CloseProject.UseVisualStyleBackColor = False
+        Me.RefreshButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(186, Byte), Integer))
+        Me.RefreshButton.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.RefreshButton.ForeColor = System.Drawing.SystemColors.Window
+        Me.RefreshButton.Location = New System.Drawing.Point(772, 103)
+        Me.RefreshButton.Name = "RefreshButton"
+        Me.RefreshButton.Size = New System.Drawing.Size(264, 62)
+        Me.RefreshButton.TabIndex = 2
+        Me.RefreshButton.Text = "再表示"
+        Me.RefreshButton.UseVisualStyleBackColor = False
         '
         'DataGridView1
         '
@@ -461,8 +461,8 @@ Partial Class SearchProject
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.DataGridView1)
-        Me.Controls.Add(Me.CloseProject)
-        Me.Controls.Add(Me.search)
+        Me.Controls.Add(Me.RefreshButton)
+        Me.Controls.Add(Me.CreateButton)
         Me.Controls.Add(Me.group1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MainMenuStrip = Me.MenuStrip1
@@ -491,8 +491,8 @@ Partial Class SearchProject
     Friend WithEvents Label3 As Label
     Friend WithEvents Label2 As Label
     Friend WithEvents Label1 As Label
-    Friend WithEvents search As Button
-    Friend WithEvents CloseProject As Button
+    Friend WithEvents CreateButton As Button
+    Friend WithEvents RefreshButton As Button
     Friend WithEvents DataGridView1 As DataGridView
     Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
     Friend WithEvents 選択ToolStripMenuItem As ToolStripMenuItem

@@ -77,11 +77,11 @@ Public Class SearchProject
 
             ShowDG1()
             'フォーム上にEnterの時だけ押せるボタンを追加(.NET FrameWork を使用した場合）
-            Me.AcceptButton = CloseProject
+            Me.AcceptButton = RefreshButton
         End If
 
     End Sub
-    Private Sub search_Click(sender As Object, f As EventArgs) Handles search.Click
+    Private Sub CreateButton_Click(sender As Object, f As EventArgs) Handles CreateButton.Click
         Dim FR As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\ps_lite\WDir", False)
 
         If FR Is Nothing Then
@@ -111,7 +111,7 @@ Public Class SearchProject
         End If
     End Sub
 
-    Private Sub CloseProject_Click(sender As Object, e As EventArgs) Handles CloseProject.Click
+    Private Sub RefreshButton_Click(sender As Object, e As EventArgs) Handles RefreshButton.Click
         ShowDG1()
     End Sub
 

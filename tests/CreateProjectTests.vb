@@ -27,7 +27,7 @@ Public Class CreateProjectTests
     <Fact>
     Public Sub SaveRefusesAnEmptyTitleAndAStartAfterTheEnd()
         Using Data As New DataFolder()
-            OpenSearch().search.PerformClick()
+            OpenSearch().CreateButton.PerformClick()
             Using Answers As New Modal()
                 SaveItem("")
                 SaveItem("逆順", Start:=#2026-12-10#, Due:=#2026-12-01#)
@@ -58,7 +58,7 @@ Public Class CreateProjectTests
             End Using
             Item.Close()
             Using Answers As New Modal()
-                Opened(Of SearchProject)().search.PerformClick()
+                Opened(Of SearchProject)().CreateButton.PerformClick()
                 Opened(Of CreateProject)().Button1.PerformClick()
                 Assert.Equal({"新規保存後ファイルを添付できます"}, Answers.Texts)
             End Using
@@ -69,7 +69,7 @@ Public Class CreateProjectTests
     Public Sub MailHandsTheItemToTheMailClient()
         Using Data As New DataFolder(), Opener As New Desktop()
             Data.WriteItem("p_1", "案件", Detail:="詳細" & vbLf & "2行目")
-            EditFirstProject().CloseButton.PerformClick()
+            EditFirstProject().MailButton.PerformClick()
             Assert.Equal("mailto:?subject=案件&body=詳細%0D%0A2行目", Opener.Opened())
         End Using
     End Sub

@@ -30,11 +30,11 @@ Public Class Form8Tests
             All.ModifyBox.SelectedIndex = 1
             Assert.Equal({"p_1", "p_2"}, Red())
             All.Keyword1.Text = "仕様書"
-            All.CloseProject.PerformClick()
+            All.RefreshButton.PerformClick()
             Assert.Equal("0", All.TextBox2.Text)
             PressDelete(All.DataGridView1)
             All.CheckBox1.Checked = True
-            All.CloseProject.PerformClick()
+            All.RefreshButton.PerformClick()
             Assert.Equal({"p_2"}, Column(All.DataGridView1, 0))
             Assert.Equal(Color.Red, All.DataGridView1(10, 0).Style.ForeColor)
         End Using

@@ -37,7 +37,7 @@ Public Class LicenceTests
             Using Answers As New Modal()
                 PickRow(Search.DataGridView1, 0, Search.ToolStripMenuItem1)
                 Assert.Empty(Answers.Texts)
-                Search.search.PerformClick()
+                Search.CreateButton.PerformClick()
                 Assert.Equal({"プロジェクト数が2つ以上です。ライセンス番号を入力してください"}, Answers.Texts)
                 Assert.True(Opened(Of CreateProject)().detail.ReadOnly)
                 Data.WriteItem("p_3", "三つ目")

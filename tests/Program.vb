@@ -47,9 +47,9 @@ Public Module Program
                                Optional Start As Date = #2026-12-01#, Optional Due As Date = #2026-12-10#) As SearchProject
         Dim Search = OpenSearch()
         NextSecond()
-        Search.search.PerformClick()
+        Search.CreateButton.PerformClick()
         SaveItem(Title, Status, Owner, Start, Due)
-        Search.CloseProject.PerformClick()
+        Search.RefreshButton.PerformClick()
         Return Search
     End Function
 

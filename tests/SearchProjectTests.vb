@@ -19,7 +19,7 @@ Public Class SearchProjectTests
             Dim Search = OpenSearch()
             DataFolder.WriteKey("WDir", Data.Path)
             Data.WriteItem("p_1", "既存案件")
-            Search.search.PerformClick()
+            Search.CreateButton.PerformClick()
             Opened(Of CreateProject)().Close()
             Assert.Equal({"p_1"}, Column(Search.DataGridView1, 0))
         End Using
@@ -85,26 +85,26 @@ Public Class SearchProjectTests
             Dim Titles = Function() Column(Search.DataGridView1, 2).OrderBy(Function(t) t).ToArray()
             Assert.Equal({"設計", "製造", "試験"}.OrderBy(Function(t) t), Titles())
             Search.StatusList1.Text = "open"
-            Search.CloseProject.PerformClick()
+            Search.RefreshButton.PerformClick()
             Assert.Equal({"設計", "試験"}.OrderBy(Function(t) t), Titles())
             Search.OwnerList1.Text = "田中"
-            Search.CloseProject.PerformClick()
+            Search.RefreshButton.PerformClick()
             Assert.Equal({"試験"}, Titles())
             Search.StatusList1.Text = ""
             Search.Keyword1.Text = "帳票"
-            Search.CloseProject.PerformClick()
+            Search.RefreshButton.PerformClick()
             Assert.Equal({"製造", "試験"}.OrderBy(Function(t) t), Titles())
             Search.Keyword1.Text = "製造"
-            Search.CloseProject.PerformClick()
+            Search.RefreshButton.PerformClick()
             Assert.Equal({"製造"}, Titles())
             Search.Keyword1.Text = ""
             Search.OwnerList1.Text = ""
             Search.End1.Value = #2026-05-01#
-            Search.CloseProject.PerformClick()
+            Search.RefreshButton.PerformClick()
             Assert.Equal({"設計", "製造"}.OrderBy(Function(t) t), Titles())
             ' The Delete key on a list that nothing passes does nothing.
             Search.Keyword1.Text = "該当なし"
-            Search.CloseProject.PerformClick()
+            Search.RefreshButton.PerformClick()
             PressDelete(Search.DataGridView1)
             Assert.Equal(3, Directory.GetFiles(Path.Combine(Data.Path, "project"), "*.txt").Length)
         End Using

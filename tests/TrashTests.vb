@@ -43,7 +43,7 @@ Public Class TrashTests
             Assert.False(Directory.Exists(Path.Combine(Data.Path, "attached", "p_1", "t_1")))
             Assert.Equal({"p_2,,p_2,P,別案件"}, SortedRows(Grid, 5))
             Using Answers As New Modal(DialogResult.Yes)
-                Trash.CloseProject.PerformClick()
+                Trash.EmptyTrashButton.PerformClick()
             End Using
             Assert.Equal("0", Trash.TextBox2.Text)
             Using Answers As New Modal(DialogResult.Yes)
