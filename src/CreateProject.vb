@@ -25,7 +25,7 @@ Public Class CreateProject
         Dim RegKey As Microsoft.Win32.RegistryKey
         Dim arrLines As ArrayList, CreatedDate As Date, ChangedDate As Date
         Dim objFso As StreamReader
-        Dim RegString2 As String
+        Dim ConfigFile As String
         Dim SerialInt As Integer
         Dim AttachCount As Integer
         PName = PName1
@@ -164,8 +164,8 @@ Public Class CreateProject
             OrgFileName = DtNowString + "_" + SerialHex + "_" + MacAdd2
 
             StatusList.Items.Clear()
-            RegString2 = WDir + "\config\status.txt"
-            objFso = New StreamReader(RegString2, Encoding.Default)
+            ConfigFile = WDir + "\config\status.txt"
+            objFso = New StreamReader(ConfigFile, Encoding.Default)
             Do While objFso.Peek() <> -1
                 ' Only the first tab-separated column of each status line is shown.
                 Dim sTokens() As String = Split(objFso.ReadLine, vbTab)
@@ -174,8 +174,8 @@ Public Class CreateProject
             objFso.Close()
 
             OwnerList.Items.Clear()
-            RegString2 = WDir + "\config\owner.txt"
-            objFso = New StreamReader(RegString2, Encoding.Default)
+            ConfigFile = WDir + "\config\owner.txt"
+            objFso = New StreamReader(ConfigFile, Encoding.Default)
             Do While objFso.Peek() <> -1
                 OwnerList.Items.Add(objFso.ReadLine)
             Loop

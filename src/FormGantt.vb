@@ -336,9 +336,9 @@ Public Class FormGantt
 
         If PName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 ' The project file is WDir\project\PName.txt, a task file sits in the PName
                 ' folder, and an action file sits in the PName\TName folder.
                 FullFileName = WDir & "\project\" & PName & ".txt"
@@ -346,11 +346,11 @@ Public Class FormGantt
                 ' Saved changes appear on the next refresh.
                 Dim newform As New CreateProject(FullFileName, PName, "", "", 2, 1)
                 newform.Show()
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 FullFileName = WDir & "\project\" & PName & "\" & TAName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TAName, "", 2, 2)
                 newform.Show()
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 FullFileName = WDir & "\project\" & PName & "\" & TName & "\" & TAName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TName, TAName, 2, 3)
                 newform.Show()
@@ -372,17 +372,17 @@ Public Class FormGantt
 
         If PName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 FullFileName = WDir & "\project\" & PName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, "", "", 2, 1)
                 newform.Show()
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 FullFileName = WDir & "\project\" & PName & "\" & TAName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TAName, "", 2, 2)
                 newform.Show()
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 FullFileName = WDir & "\project\" & PName & "\" & TName & "\" & TAName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TName, TAName, 2, 3)
                 newform.Show()
@@ -399,7 +399,7 @@ Public Class FormGantt
     ''' This handles Click on the menu bar. It relabels the new-item entry for the level of the
     ''' current row, in the same blue as task rows or green as action rows.
     ''' </summary>
-    Private Sub MenuStrip1_Opening(sender As Object, e As EventArgs) Handles MenuStrip1.Click
+    Private Sub MenuStrip1_Click(sender As Object, e As EventArgs) Handles MenuStrip1.Click
 
         If DataGridView1.CurrentRow Is Nothing Then Exit Sub
 
@@ -409,15 +409,15 @@ Public Class FormGantt
 
         If PName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 新規TopMenu.Text = "中分類を新規作成"
                 新規TopMenu.BackColor = Color.FromArgb(169, 208, 245)
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 新規TopMenu.Text = "小分類を新規作成"
                 新規TopMenu.BackColor = Color.FromArgb(129, 247, 129)
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 新規TopMenu.Text = "小分類を新規作成"
                 新規TopMenu.BackColor = Color.FromArgb(129, 247, 129)
             End If
@@ -434,15 +434,15 @@ Public Class FormGantt
 
         If PName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 新規MouseMenu.Text = "中分類を新規作成"
                 新規MouseMenu.BackColor = Color.FromArgb(169, 208, 245)
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 新規MouseMenu.Text = "小分類を新規作成"
                 新規MouseMenu.BackColor = Color.FromArgb(129, 247, 129)
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 新規MouseMenu.Text = "小分類を新規作成"
                 新規MouseMenu.BackColor = Color.FromArgb(129, 247, 129)
             End If
@@ -458,20 +458,20 @@ Public Class FormGantt
 
         If PName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 ' On a project row a new task is made in the project folder. On a task row a new
                 ' action is made under that task. On an action row the new action goes under its
                 ' parent task TName, as a sibling.
                 FullFileName = WDir & "\project\" & PName & "\" & TAName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TAName, "", 1, 2)
                 newform.Show()
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 FullFileName = WDir & "\project\" & PName & "\" & TAName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TAName, "", 1, 3)
                 newform.Show()
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 FullFileName = WDir & "\project\" & PName & "\" & TName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TName, "", 1, 3)
                 newform.Show()
@@ -494,17 +494,17 @@ Public Class FormGantt
 
         If PName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 FullFileName = WDir & "\project\" & PName & "\" & TAName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TAName, "", 1, 2)
                 newform.Show()
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 FullFileName = WDir & "\project\" & PName & "\" & TAName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TAName, "", 1, 3)
                 newform.Show()
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 FullFileName = WDir & "\project\" & PName & "\" & TName & ".txt"
                 Dim newform As New CreateProject(FullFileName, PName, TName, "", 1, 3)
                 newform.Show()
@@ -524,13 +524,13 @@ Public Class FormGantt
 
         If TAName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 CopyProject(WDir, PName, "", "", 1)
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 CopyProject(WDir, PName, TAName, "", 2)
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 CopyProject(WDir, PName, TName, TAName, 3)
             End If
         End If
@@ -548,13 +548,13 @@ Public Class FormGantt
 
         If TAName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 CopyProject(WDir, PName, "", "", 1)
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 CopyProject(WDir, PName, TAName, "", 2)
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 CopyProject(WDir, PName, TName, TAName, 3)
             End If
         End If
@@ -585,15 +585,15 @@ Public Class FormGantt
 
         If TAName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 ' The whole project is gone after the move, so this window is closed.
                 MoveProject(WDir, PName, "", "", 1)
                 Me.Close()
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 MoveProject(WDir, PName, TAName, "", 2)
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 MoveProject(WDir, PName, TName, TAName, 3)
             End If
         End If
@@ -620,14 +620,14 @@ Public Class FormGantt
 
         If TAName <> "" Then
 
-            Dim Tyear As String
-            Tyear = TAName.Substring(0, 1)
-            If Tyear = "p" Then
+            Dim TACode As String
+            TACode = TAName.Substring(0, 1)
+            If TACode = "p" Then
                 MoveProject(WDir, PName, "", "", 1)
                 Me.Close()
-            ElseIf Tyear = "t" Then
+            ElseIf TACode = "t" Then
                 MoveProject(WDir, PName, TAName, "", 2)
-            ElseIf Tyear = "a" Then
+            ElseIf TACode = "a" Then
                 MoveProject(WDir, PName, TName, TAName, 3)
             End If
         End If
@@ -649,14 +649,14 @@ Public Class FormGantt
 
             If TAName <> "" Then
 
-                Dim Tyear As String
-                Tyear = TAName.Substring(0, 1)
-                If Tyear = "p" Then
+                Dim TACode As String
+                TACode = TAName.Substring(0, 1)
+                If TACode = "p" Then
                     MoveProject(WDir, PName, "", "", 1)
                     Me.Close()
-                ElseIf Tyear = "t" Then
+                ElseIf TACode = "t" Then
                     MoveProject(WDir, PName, TAName, "", 2)
-                ElseIf Tyear = "a" Then
+                ElseIf TACode = "a" Then
                     MoveProject(WDir, PName, TName, TAName, 3)
                 End If
             End If
@@ -685,17 +685,17 @@ Public Class FormGantt
 
             If PName <> "" Then
 
-                Dim Tyear As String
-                Tyear = TAName.Substring(0, 1)
-                If Tyear = "p" Then
+                Dim TACode As String
+                TACode = TAName.Substring(0, 1)
+                If TACode = "p" Then
                     FullFileName = WDir & "\project\" & PName & ".txt"
                     Dim newform As New CreateProject(FullFileName, PName, "", "", 2, 1)
                     newform.Show()
-                ElseIf Tyear = "t" Then
+                ElseIf TACode = "t" Then
                     FullFileName = WDir & "\project\" & PName & "\" & TAName & ".txt"
                     Dim newform As New CreateProject(FullFileName, PName, TAName, "", 2, 2)
                     newform.Show()
-                ElseIf Tyear = "a" Then
+                ElseIf TACode = "a" Then
                     FullFileName = WDir & "\project\" & PName & "\" & TName & "\" & TAName & ".txt"
                     Dim newform As New CreateProject(FullFileName, PName, TName, TAName, 2, 3)
                     newform.Show()
@@ -986,7 +986,7 @@ Public Class FormGantt
 
 
                     '----------------- タイトルの行の色をつける -----------------
-                    Dim Tyear As String
+                    Dim TACode As String
                     TAName = System.Convert.ToString(DataGridView1(0, y).Value)
                     wfrom = System.Convert.ToString(DataGridView1(6, y).Value)
 
@@ -994,18 +994,18 @@ Public Class FormGantt
                     ' The first letter of the ID column picks the level: "p" for project, "t" for
                     ' task, "a" for action. The same rule drives every menu handler. The project
                     ' row's ID is PName itself.
-                    Tyear = TAName.Substring(0, 1)
-                    If Tyear = "p" Then
+                    TACode = TAName.Substring(0, 1)
+                    If TACode = "p" Then
                         For i = 0 To 9
                             DataGridView1(i, y).Style.BackColor = Color.FromArgb(245, 188, 169)
                         Next
                         DataGridView1(3, y).Style.BackColor = Color.FromArgb(245, 188, 169)
 
-                    ElseIf Tyear = "t" Then
+                    ElseIf TACode = "t" Then
                         For i = 0 To 9
                             DataGridView1(i, y).Style.BackColor = Color.FromArgb(169, 208, 245)
                         Next
-                    ElseIf Tyear = "a" Then
+                    ElseIf TACode = "a" Then
                         For i = 0 To 9
                             DataGridView1(i, y).Style.BackColor = Color.FromArgb(129, 247, 129)
 

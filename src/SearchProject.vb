@@ -21,10 +21,10 @@ Public Class SearchProject
     Private Sub SearchProject_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Without this registry key nothing is loaded and the grid stays empty.
-        Dim FR As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\ps_lite\WDir", False)
-        If Not (FR Is Nothing) Then
-            WDir = DirectCast(FR.GetValue("string"), String)
-            FR.Close()
+        Dim RegKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\ps_lite\WDir", False)
+        If Not (RegKey Is Nothing) Then
+            WDir = DirectCast(RegKey.GetValue("string"), String)
+            RegKey.Close()
             ProjectDir = WDir & "\project"
 
             ' The limit defaults to one year from today, so anything ending within the next year
@@ -82,13 +82,13 @@ Public Class SearchProject
 
     End Sub
     Private Sub CreateButton_Click(sender As Object, f As EventArgs) Handles CreateButton.Click
-        Dim FR As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\ps_lite\WDir", False)
+        Dim RegKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\ps_lite\WDir", False)
 
-        If FR Is Nothing Then
+        If RegKey Is Nothing Then
             MsgBox("データフォルダーを指定してください")
         Else
-            WDir = DirectCast(FR.GetValue("string"), String)
-            FR.Close()
+            WDir = DirectCast(RegKey.GetValue("string"), String)
+            RegKey.Close()
 
             Dim ConfigDir As String
             Dim AttachedDir As String
