@@ -35,7 +35,7 @@ Public Class EditStatus
 
     Private Sub EditStatus_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Dim col_c As New DataGridViewComboBoxColumn
+        Dim col_c As DataGridViewComboBoxColumn
         ' The colour cell holds the colour name itself, picked from the names of ColorCode.
         col_c = DirectCast(Me.DataGridView1.Columns(1), DataGridViewComboBoxColumn)
         col_c.Items.AddRange(ColorCode)
@@ -64,7 +64,7 @@ Public Class EditStatus
                     cf = Split(sr_S.ReadLine, vbTab)
                     ' Every line needs a tab. With no match, sl_Cv keeps the previous line's
                     ' index, or 0 (Red) on the first line.
-                    For sl_C = 0 To 7
+                    For sl_C = 0 To ColorCode.Length - 1
                         If cf(1) = ColorCode(sl_C) Then
                             sl_Cv = sl_C
                             Exit For

@@ -90,13 +90,13 @@ Public Class Form10
                 ' project is p1.
                 Dim Sp2() = Split(Path.ChangeExtension(A, Nothing), Path.DirectorySeparatorChar)
                 Dim WCount = Sp2.Count - 1
-                Dim TAName As String = Sp2(WCount).Substring(0, 1)
+                Dim firstc As String = Sp2(WCount).Substring(0, 1)
                 ' Files whose name starts with any other letter are read but not listed.
-                If TAName = "p" Then
+                If firstc = "p" Then
                     DataGridView1.Rows.Add(Sp2(WCount), "", Sp2(WCount), "P", HeaderList.Item(0), HeaderList.Item(1), HeaderList.Item(2), HeaderList.Item(3), HeaderList.Item(4), HeaderList.Item(15))
-                ElseIf TAName = "t" Then
+                ElseIf firstc = "t" Then
                     DataGridView1.Rows.Add(Sp2(WCount), Sp2(WCount - 1), Sp2(WCount - 1), "T", HeaderList.Item(0), HeaderList.Item(1), HeaderList.Item(2), HeaderList.Item(3), HeaderList.Item(4), HeaderList.Item(15))
-                ElseIf TAName = "a" Then
+                ElseIf firstc = "a" Then
                     DataGridView1.Rows.Add(Sp2(WCount), Sp2(WCount - 1), Sp2(WCount - 2), "A", HeaderList.Item(0), HeaderList.Item(1), HeaderList.Item(2), HeaderList.Item(3), HeaderList.Item(4), HeaderList.Item(15))
                 End If
 

@@ -26,9 +26,8 @@ Public Class Form8
         ' If this key is missing, nothing is loaded and the form stays open with an empty grid.
         regkey = Registry.CurrentUser.OpenSubKey("Software\ps_lite\WDir", False)
         If Not regkey Is Nothing Then
-            Dim regstr As String = DirectCast(regkey.GetValue("string"), String)
+            WDir = DirectCast(regkey.GetValue("string"), String)
             regkey.Close()
-            WDir = regstr
             ' The default cutoff is one year from today, so nearly all current records pass the
             ' date filter.
             End1.Value = DateTime.Now.AddDays(365)
@@ -868,7 +867,7 @@ Public Class Form8
         ' One slot per row. With no rows these are zero-length arrays.
         Dim arraySD(DataGridView1.RowCount - 1) As Date
         Dim arrayED(DataGridView1.RowCount - 1) As Date
-        Dim BCode As String
+        Dim TACode As String
         For j = 0 To DataGridView1.RowCount - 1
             ' Columns 7 and 8 hold the raw text of Lin1(3) and Lin1(4), converted to Date here.
             ' Text that cannot be converted stops the refresh.
@@ -878,12 +877,12 @@ Public Class Form8
             TName = Convert.ToString(DataGridView1(5, j).Value)
             ' Rows are tinted by level, and only the fixed columns 0 to 10 are tinted. Any ID not
             ' starting with p or t gets the action colour.
-            BCode = TAName.Substring(0, 1)
-            If String.Compare(BCode, "p") = 0 Then
+            TACode = TAName.Substring(0, 1)
+            If String.Compare(TACode, "p") = 0 Then
                 For b = 0 To 10
                     DataGridView1.Item(b, j).Style.BackColor = Color.FromArgb(245, 188, 169)
                 Next b
-            ElseIf String.Compare(BCode, "t") = 0 Then
+            ElseIf String.Compare(TACode, "t") = 0 Then
                 For b = 0 To 10
                     DataGridView1.Item(b, j).Style.BackColor = Color.FromArgb(169, 208, 245)
                 Next b
